@@ -47,7 +47,7 @@ Partial Public Class Form1
         strCut = Mid(strTemp, tempStart, tempEnd - tempStart)
     End Function
 
-    Private Sub SaveLogAndExit(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub SaveLogAndExit(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         Try
             Dim path As String

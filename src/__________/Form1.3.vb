@@ -61,7 +61,7 @@ Partial Public Class Form1
                     If encode Is Nothing Then
                         encode = System.Text.Encoding.Default
                     End If
-                    txt = VisualBasicCompat.Wrappers.FileOps.FileSystem.ReadAllText(bj, encode)
+                    txt = FileIO.FileSystem.ReadAllText(bj, encode)
 
                     ' A non-empty match result means a signature was found.
                     If FileTools.FileHelper.MatchSignature(txt, 特征码).ToString <> "" Then
@@ -174,7 +174,7 @@ Partial Public Class Form1
                     If encode Is Nothing Then
                         encode = System.Text.Encoding.Default
                     End If
-                    txt = VisualBasicCompat.Wrappers.FileOps.FileSystem.ReadAllText(cj, encode)
+                    txt = FileIO.FileSystem.ReadAllText(cj, encode)
 
                     If FileTools.FileHelper.MatchSignature(txt, 特征码).ToString <> "" Then
                         Me.NotifyIcon1.BalloonTipIcon = ToolTipIcon.Error
@@ -291,7 +291,7 @@ Partial Public Class Form1
                         If encode Is Nothing Then
                             encode = System.Text.Encoding.Default
                         End If
-                        txt = VisualBasicCompat.Wrappers.FileOps.FileSystem.ReadAllText(bj, encode)
+                        txt = FileIO.FileSystem.ReadAllText(bj, encode)
 
                         If FileTools.FileHelper.MatchSignature(txt, 特征码).ToString <> "" Then
                             Me.NotifyIcon1.BalloonTipIcon = ToolTipIcon.Error

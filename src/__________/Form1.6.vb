@@ -1,0 +1,152 @@
+Imports System.IO
+Imports System.Threading
+
+Namespace 剑儿服务器木马监控器
+Partial Public Class Form1
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Creates what the fields need and reads the settings file kept beside the program.
+    ''' </summary>
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        MonitoredPaths = New ArrayList
+        ConfigFilePath = Path.Combine(Application.StartupPath, "config.ini")
+        LogFilePath = Path.Combine(Application.StartupPath, "log")
+        MailBody = ""
+        读取设置()
+    End Sub
+
+    Friend Function 读配置(ByVal key As String, ByVal def As String) As String
+        Dim buf As String = Space(4096)
+        Dim n As Integer = GetPrivateProfileStringA("Settings", key, def, buf, buf.Length, ConfigFilePath)
+        Return buf.Split(Chr(0))(0).Trim()
+    End Function
+
+    Friend Sub 写配置(ByVal key As String, ByVal value As String)
+        Try
+            WritePrivateProfileStringA("Settings", key, value, ConfigFilePath)
+        Catch ex As ArgumentException
+            ' Mono copies ByVal String arguments back by their character count, which cuts a
+            ' value holding non-ASCII text; the value was already written when this is raised.
+        End Try
+    End Sub
+
+    Friend Sub 读取设置()
+        新建 = 读配置("New", "1") = "1"
+        编辑 = 读配置("Edit", "1") = "1"
+        删除 = 读配置("Delete", "1") = "1"
+        重命名 = 读配置("Rename", "1") = "1"
+        过虑列表 = 读配置("Include", "")
+        过虑列表no = 读配置("Exclude", "")
+        木马监控后缀 = 读配置("ScriptSuffixes", "")
+        特征码 = 读配置("Signatures", "")
+        CheckBox包含子目录.Checked = 读配置("Subdirs", "1") = "1"
+        CheckBox改名保护.Checked = 读配置("RenameProtect", "0") = "1"
+        CheckBox木马特征.Checked = 读配置("MailOnTrojan", "0") = "1"
+        smtpurl = 读配置("smtpurl", "")
+        smtpPort = 读配置("smtpPort", "25")
+        mailuser = 读配置("mailuser", "")
+        maipass = 读配置("maipass", "")
+        收件人 = 读配置("Recipient", "")
+        邮件状态 = 读配置("MailState", "0")
+        邮件方式 = 读配置("MailMode", "0")
+        邮件每隔 = 读配置("MailEvery", "60")
+        邮件时 = 读配置("MailHour", "8")
+        邮件分 = 读配置("MailMinute", "0")
+    End Sub
+
+    ''' <summary>
+    ''' Adds a row (kind, path, time, note) to LogListView and keeps it for the next mail. The
+    ''' watchers call this from their own threads, so the row is added on the UI thread.
+    ''' </summary>
+    Public Sub 添加(ByVal kind As String, ByVal path As String, ByVal note As String)
+        If LogListView.InvokeRequired Then
+            LogListView.Invoke(New Action(Of String, String, String)(AddressOf 添加), kind, path, note)
+            Return
+        End If
+        Dim time As String = Now.ToString("yyyy-MM-dd HH:mm:ss")
+        Dim item As New ListViewItem(kind)
+        item.SubItems.Add(path)
+        item.SubItems.Add(time)
+        item.SubItems.Add(note)
+        LogListView.Items.Add(item)
+        SyncLock Me
+            MailBody = MailBody & kind & "  " & path & "  " & time & "  " & note & vbCrLf
+        End SyncLock
+    End Sub
+
+    ''' <summary>
+    ''' Handles a deleted file with the same exclude and include lists as the other events.
+    ''' </summary>
+    Public Sub 删除文件(ByVal source As Object, ByVal ByVale As System.IO.FileSystemEventArgs)
+        Try
+            Dim fullPath As String = ByVale.FullPath.ToString
+            For Each 过虑目录 As String In 过虑列表no.Split("|")
+                If 过虑目录 <> "" AndAlso fullPath.LastIndexOf(过虑目录) > 0 Then Exit Sub
+            Next
+            If 过虑列表 <> "" Then
+                For Each 过虑名称 As String In 过虑列表.Split("|")
+                    If 过虑名称 <> "" AndAlso fullPath.LastIndexOf(过虑名称) > 0 Then
+                        添加("文件删除", fullPath, "")
+                        Exit Sub
+                    End If
+                Next
+            Else
+                添加("文件删除", fullPath, "")
+            End If
+        Catch
+        End Try
+    End Sub
+
+    Private Sub AddDirectoryClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button添加目录.Click
+        If folderBrowserDialog1.ShowDialog() = DialogResult.OK AndAlso folderBrowserDialog1.SelectedPath <> "" Then
+            If Not ListBox监控目录.Items.Contains(folderBrowserDialog1.SelectedPath) Then
+                ListBox监控目录.Items.Add(folderBrowserDialog1.SelectedPath)
+            End If
+        End If
+    End Sub
+
+    Private Sub Button删除选中_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button删除选中.Click
+        If ListBox监控目录.SelectedIndex >= 0 Then ListBox监控目录.Items.RemoveAt(ListBox监控目录.SelectedIndex)
+    End Sub
+
+    Private Sub Button清空目录_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button清空目录.Click
+        ListBox监控目录.Items.Clear()
+    End Sub
+
+    ''' <summary>
+    ''' Mails the rows gathered since the last mail to 收件人 through the SMTP server in the
+    ''' settings. Runs on its own thread; a port outside 1 to 65535 sends nothing.
+    ''' </summary>
+    Public Sub 发送邮件()
+        Try
+            Dim port As Integer
+            If Not Integer.TryParse(smtpPort, port) OrElse port < 1 OrElse port > 65535 Then Exit Sub
+            Dim body As String
+            SyncLock Me
+                body = MailBody
+            End SyncLock
+            Dim msg As New jmail.Message
+            msg.From = If(mailuser.Contains("@"), mailuser, 收件人)
+            msg.MailServerUserName = mailuser
+            msg.MailServerPassWord = maipass
+            msg.AddRecipient(收件人)
+            msg.Subject = "木马监控报告 " & Now.ToString("yyyy-MM-dd HH:mm")
+            msg.Body = body
+            If msg.Send(smtpurl & ":" & port) Then
+                SyncLock Me
+                    MailBody = MailBody.Substring(body.Length)
+                End SyncLock
+                MailSendCount += 1
+            End If
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ' Ends the 10-minute pause between backdoor mails.
+    Private Sub Timer木马特征_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer木马特征.Tick
+        Timer木马特征.Enabled = False
+    End Sub
+
+End Class
+End Namespace
