@@ -148,5 +148,25 @@ Partial Public Class Form1
         Timer木马特征.Enabled = False
     End Sub
 
+    ''' <summary>
+    ''' Writes the rows not yet written to the day's log file (yyyy-MM-dd.log in the log folder),
+    ''' one row a line: kind, path, time and note separated by tabs.
+    ''' </summary>
+    Private Sub Timer每隔5分钟保全日志_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer每隔5分钟保全日志.Tick
+        Try
+            Directory.CreateDirectory(LogFilePath)
+            Dim file As String = Path.Combine(LogFilePath, Now.ToString("yyyy-MM-dd") & ".log")
+            Using sw As New StreamWriter(file, True, System.Text.Encoding.UTF8)
+                For Each item As ListViewItem In LogListView.Items
+                    If item.Tag Is Nothing Then
+                        sw.WriteLine(String.Join(vbTab, item.Text, item.SubItems(1).Text, item.SubItems(2).Text, item.SubItems(3).Text))
+                        item.Tag = file
+                    End If
+                Next
+            End Using
+        Catch ex As Exception
+        End Try
+    End Sub
+
 End Class
 End Namespace
