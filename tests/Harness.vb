@@ -1,5 +1,6 @@
 Imports System.Reflection
 Imports System.Threading
+Imports System.Windows
 Imports 剑儿服务器木马监控器
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
@@ -29,7 +30,7 @@ Public Module Harness
             Dim forms As Form() = OpenForms()
             If forms.OfType(Of 启动窗口).Any() Then SplashSeen = True
             Dim f As Form1 = forms.OfType(Of Form1).FirstOrDefault()
-            If f IsNot Nothing AndAlso f.IsHandleCreated AndAlso f.Visible Then _form = f : Exit Do
+            If f IsNot Nothing AndAlso f.IsHandleCreated AndAlso f.Visible AndAlso f.InvokeRequired Then _form = f : Exit Do
             Thread.Sleep(50)
         Loop
         Assert.NotNull(_form)
@@ -43,17 +44,55 @@ Public Module Harness
         End Try
     End Function
 
+    ' The calls are run by a timer on the UI thread, in that thread's own context as a user's
+    ' clicks are (Control.Invoke would run them in another, where My.Forms is not the program's).
+    Private ReadOnly Work As New Concurrent.ConcurrentQueue(Of Action)
+    Private Pump As Windows.Forms.Timer
+
+    Private Sub RunQueued(ByVal sender As Object, ByVal e As EventArgs)
+        Dim a As Action = Nothing
+        Do While Work.TryDequeue(a)
+            a()
+        Loop
+    End Sub
+
+    Private Function Run(ByVal d As [Delegate], ByVal wait As Boolean) As Object
+        If Not Main.InvokeRequired Then Return d.DynamicInvoke()
+        If Pump Is Nothing Then
+            Main.Invoke(New Action(Sub()
+                                       Pump = New Windows.Forms.Timer With {.Interval = 20}
+                                       AddHandler Pump.Tick, AddressOf RunQueued
+                                       Pump.Start()
+                                   End Sub))
+        End If
+        Dim result As Object = Nothing, failure As Exception = Nothing
+        Dim done As New ManualResetEvent(False)
+        Work.Enqueue(Sub()
+                         Try
+                             result = d.DynamicInvoke()
+                         Catch ex As TargetInvocationException
+                             failure = ex.InnerException
+                         End Try
+                         done.Set()
+                     End Sub)
+        If Not wait Then Return Nothing
+        done.WaitOne()
+        If failure IsNot Nothing Then Throw failure
+        Return result
+    End Function
+
     Public Function UI(Of T)(ByVal f As Func(Of T)) As T
-        Return CType(Main.Invoke(f), T)
+        Return CType(Run(f, True), T)
     End Function
 
     Public Sub UI(ByVal a As Action)
-        Main.Invoke(a)
+        Run(a, True)
     End Sub
 
     ''' <summary>Runs an action that opens a modal window, without waiting for it.</summary>
     Public Sub Post(ByVal a As Action)
-        Main.BeginInvoke(a)
+        ' Handed on from the timer, so the timer goes on running calls while the window is open.
+        Run(New Action(Sub() Main.BeginInvoke(a)), False)
     End Sub
 
     Public Function WaitFor(ByVal cond As Func(Of Boolean), Optional ByVal seconds As Integer = 20) As Boolean

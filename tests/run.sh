@@ -6,7 +6,7 @@ cd "$(dirname "$0")/.."
 dotnet build tests/App.Tests.vbproj -v q -nologo
 cd tests/bin
 set +e
-PATH="$(cd ../../stubs/bin && pwd):$PATH" MONO_IOMAP=all mono xunit.console.exe App.Tests.dll -noappdomain -parallel none > test.log 2>&1
+PATH="$(cd ../../stubs/bin && pwd):$PATH" MONO_IOMAP=all mono --debug xunit.console.exe App.Tests.dll -noappdomain -parallel none > test.log 2>&1
 rc=$?
 grep -v '^ *at \|ThreadAbortException' test.log
 grep -o 'Total: [0-9]*, Errors: [0-9]*, Failed: [0-9]*' test.log | awk -F'[:,] *' '{ print "xunit: " $2 - $4 - $6 " passed, " $4 + $6 " failed" }'

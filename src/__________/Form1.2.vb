@@ -219,6 +219,7 @@ Partial Public Class Form1
             ' the list and the counter stay in step.
             Dim fsw As New FileSystemWatcher()    '实例化FileSystemWatcher对象
             fsw.Path = path
+            fsw.SynchronizingObject = Me   ' the handlers touch the form, so they run on its thread
             MonitoredPaths.Add(fsw)
             ProcessedCount = ProcessedCount + 1
             ToolStripStatusLabel监控状态.Text = Lookup.StringTable.ch(9064) & ProcessedCount & Lookup.StringTable.ch(9094)
