@@ -123,16 +123,13 @@ Public Class FeedbackTests
         Dim f As Form1 = Harness.Main
         Dim timer As System.Windows.Forms.Timer = f.Timer暂停软件
         ' The state StartButtonClick leaves; no folder is watched, since the given stop cannot
-        ' release watchers while the member name it calls is a hidden string. Post, not UI: under
-        ' Mono UI(...) runs on the test thread, and a timer enabled there never ticks.
-        Dim armed As Boolean
-        Post(Sub()
-                 f.Button开始监控.Enabled = False
-                 f.Button停止监控.Enabled = True
-                 timer.Enabled = True
-                 armed = True
-             End Sub)
-        Assert.True(WaitFor(Function() armed AndAlso Not timer.Enabled))
+        ' release watchers while the member name it calls is a hidden string.
+        UI(Sub()
+               f.Button开始监控.Enabled = False
+               f.Button停止监控.Enabled = True
+               timer.Enabled = True
+           End Sub)
+        Assert.True(WaitFor(Function() Not timer.Enabled))
         Assert.True(UI(Function() f.Button开始监控.Enabled AndAlso Not f.Button停止监控.Enabled))
     End Sub
 End Class

@@ -1,21 +1,9 @@
 Imports 剑儿服务器木马监控器
 
 Public Class ScanTests
-    ''' <summary>
-    ''' Harness.Main once Invoke reaches the UI thread: for a moment after Form1 shows, Mono has not
-    ''' yet recorded its thread, and Invoke runs the call on the caller's thread.
-    ''' </summary>
-    Private Function Ready() As Form1
-        Dim until As Date = Now.AddSeconds(20)
-        Do Until Harness.Main.InvokeRequired OrElse Now > until
-            Threading.Thread.Sleep(50)
-        Loop
-        Return Harness.Main
-    End Function
-
     <Fact>
     Public Sub AddAndClearScanFolders()
-        Dim f As Form1 = Ready()
+        Dim f As Form1 = Harness.Main
         Dim dir As String = NewFolder()
         Dim dlg As FolderBrowserDialog = CType(Field("folderBrowserDialog1"), FolderBrowserDialog)
         UI(Sub() dlg.SelectedPath = dir)
@@ -55,7 +43,7 @@ Public Class ScanTests
 
     <Fact>
     Public Sub ScanListsExactlyTheInfectedFilesAndReplacesWhenAsked()
-        Dim f As Form1 = Ready()
+        Dim f As Form1 = Harness.Main
         Dim dir As String = NewFolder()
         Dim bad As String = "<%eval request(""x"")%>"
         Dim asp As String = Path.Combine(dir, "a.asp"), php As String = Path.Combine(dir, "sub", "b.PHP")
@@ -89,7 +77,7 @@ Public Class ScanTests
 
     <Fact>
     Public Sub ScanWithoutFileTypesIsRefused()
-        Dim f As Form1 = Ready()
+        Dim f As Form1 = Harness.Main
         Dim old() As String = Fill(f, NewFolder(), " | ", "eval")
         Try
             Post(Sub() Click(f.BT_查杀_开始查杀))
@@ -104,7 +92,7 @@ Public Class ScanTests
 
     <Fact>
     Public Sub HitMenuShowsTheTextAndOpensTheFolder()
-        Dim f As Form1 = Ready()
+        Dim f As Form1 = Harness.Main
         Dim dir As String = NewFolder(), stubs As String = NewFolder()
         Dim hit As String = Path.Combine(dir, "x.asp")
         File.WriteAllText(hit, "<%eval%>")
