@@ -34,6 +34,9 @@ Public Module Harness
             Thread.Sleep(50)
         Loop
         Assert.NotNull(_form)
+        ' The program is still open when the runner exits; the tray icon's finalizer would then
+        ' reach a closed X connection.
+        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() GC.SuppressFinalize(_form.NotifyIcon1)
     End Sub
 
     Private Function OpenForms() As Form()
