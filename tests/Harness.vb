@@ -21,6 +21,7 @@ Public Module Harness
     End Property
 
     Private Sub Start()
+        Environment.SetEnvironmentVariable("GUARD_STUBS", NewFolder())
         Dim t As New Thread(Sub() GetType(Form1).Assembly.EntryPoint.Invoke(Nothing, New Object() {New String() {}}))
         t.SetApartmentState(ApartmentState.STA)
         t.IsBackground = True
@@ -133,6 +134,20 @@ Public Module Harness
         Dim fi As FieldInfo = If(GetType(Form1).GetField(name, flags), GetType(Form1).GetField("_" & name, flags))
         Return UI(Function() fi.GetValue(Main))
     End Function
+
+    ''' <summary>What the stand-in programs were asked since the last ClearCalls.</summary>
+    Public Function Calls() As String()
+        Dim log As String = Path.Combine(Environment.GetEnvironmentVariable("GUARD_STUBS"), "calls.log")
+        Return If(File.Exists(log), File.ReadAllLines(log), New String() {})
+    End Function
+
+    Public Sub ClearCalls()
+        File.Delete(Path.Combine(Environment.GetEnvironmentVariable("GUARD_STUBS"), "calls.log"))
+    End Sub
+
+    Public Sub Tick(ByVal t As Windows.Forms.Timer)
+        UI(Sub() GetType(Windows.Forms.Timer).GetMethod("OnTick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(t, New Object() {EventArgs.Empty}))
+    End Sub
 
     Public Function NewFolder() As String
         Dim d As String = Path.Combine(Path.GetTempPath(), "guard-" & Guid.NewGuid().ToString("N").Substring(0, 8))

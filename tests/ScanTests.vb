@@ -93,11 +93,9 @@ Public Class ScanTests
     <Fact>
     Public Sub HitMenuShowsTheTextAndOpensTheFolder()
         Dim f As Form1 = Harness.Main
-        Dim dir As String = NewFolder(), stubs As String = NewFolder()
+        Dim dir As String = NewFolder()
         Dim hit As String = Path.Combine(dir, "x.asp")
         File.WriteAllText(hit, "<%eval%>")
-        Dim oldStubs As String = Environment.GetEnvironmentVariable("GUARD_STUBS")
-        Environment.SetEnvironmentVariable("GUARD_STUBS", stubs)
         UI(Sub()
                f.LB_查杀_结果.Items.Add(hit)
                f.LB_查杀_结果.SelectedItem = hit
@@ -108,10 +106,8 @@ Public Class ScanTests
             Assert.Equal("<%eval%>", UI(Function() d.Controls(0).Text))
             CloseDialog(d, DialogResult.Cancel)
             Click(f.TSM_查杀_打开目录右键)
-            Dim log As String = Path.Combine(stubs, "calls.log")
-            Assert.True(WaitFor(Function() File.Exists(log) AndAlso File.ReadAllText(log).Contains("explorer.exe " & dir)))
+            Assert.True(WaitFor(Function() Calls().Contains("explorer.exe " & dir)))
         Finally
-            Environment.SetEnvironmentVariable("GUARD_STUBS", oldStubs)
             UI(Sub() f.LB_查杀_结果.Items.Clear())
         End Try
     End Sub

@@ -1,29 +1,10 @@
-Imports System.Reflection
 Imports Microsoft.Win32
 Imports 剑儿服务器木马监控器
 
-' The server tools tab (J21-J25). Each test points GUARD_STUBS at a folder of its own, so the
-' stand-in programs' calls.log read here is only this test's.
+' The server tools tab (J21-J25). Each test starts with an empty record of the stand-ins' calls.
 Public Class ServerToolsTests
-    Implements IDisposable
-    Private ReadOnly Stubs As String = NewFolder()
-    Private ReadOnly OldStubs As String = Environment.GetEnvironmentVariable("GUARD_STUBS")
-
     Public Sub New()
-        Environment.SetEnvironmentVariable("GUARD_STUBS", Stubs)
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Environment.SetEnvironmentVariable("GUARD_STUBS", OldStubs)
-    End Sub
-
-    Private Function Calls() As String()
-        Dim log As String = Path.Combine(Stubs, "calls.log")
-        Return If(File.Exists(log), File.ReadAllLines(log), New String() {})
-    End Function
-
-    Private Sub Tick(ByVal t As Timer)
-        UI(Sub() GetType(Timer).GetMethod("OnTick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(t, New Object() {EventArgs.Empty}))
+        ClearCalls()
     End Sub
 
     ' Clicks and answers the message that the click shows.

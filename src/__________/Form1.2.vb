@@ -109,7 +109,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub ShowSecondaryForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button监控后缀.Click
+    Private Sub ShowSecondaryForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button监控后缀.Click, 监控设置ToolStripMenuItem.Click
         Dim secondForm As New Form2()
         secondForm.Show()
     End Sub
@@ -124,7 +124,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub StopButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button停止监控.Click
+    Private Sub StopButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button停止监控.Click, 停止监控ToolStripMenuItem.Click
         Try
             Button开始监控.Enabled = True
             开始监控ToolStripMenuItem.Enabled = True
@@ -149,7 +149,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub StartButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button开始监控.Click
+    Private Sub StartButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button开始监控.Click, 开始监控ToolStripMenuItem.Click
         Dim count As Integer
         Try
 

@@ -1,5 +1,6 @@
 Imports System.IO
 Imports System.Threading
+Imports Microsoft.Win32
 
 Namespace 剑儿服务器木马监控器
 Partial Public Class Form1
@@ -13,7 +14,12 @@ Partial Public Class Form1
         ConfigFilePath = Path.Combine(Application.StartupPath, "config.ini")
         LogFilePath = Path.Combine(Application.StartupPath, "log")
         MailBody = ""
+        LastCheckedTime = Now.Ticks.ToString()
         读取设置()
+        Using run As RegistryKey = 开机运行项()
+            CheckBox开机运行.Checked = run.GetValue(Application.ProductName) IsNot Nothing
+        End Using
+        Timer发送邮件.Enabled = True
     End Sub
 
     Friend Function 读配置(ByVal key As String, ByVal def As String) As String
@@ -98,7 +104,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub AddDirectoryClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button添加目录.Click
+    Private Sub AddDirectoryClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button添加目录.Click, 添加目录ToolStripMenuItem.Click
         If folderBrowserDialog1.ShowDialog() = DialogResult.OK AndAlso folderBrowserDialog1.SelectedPath <> "" Then
             If Not ListBox监控目录.Items.Contains(folderBrowserDialog1.SelectedPath) Then
                 ListBox监控目录.Items.Add(folderBrowserDialog1.SelectedPath)
@@ -106,7 +112,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub Button删除选中_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button删除选中.Click
+    Private Sub Button删除选中_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button删除选中.Click, ToolStripMenuItem5.Click
         If ListBox监控目录.SelectedIndex >= 0 Then ListBox监控目录.Items.RemoveAt(ListBox监控目录.SelectedIndex)
     End Sub
 
@@ -166,6 +172,94 @@ Partial Public Class Form1
             End Using
         Catch ex As Exception
         End Try
+    End Sub
+
+    ' The tray icon and its menu show the window again.
+    Private Sub 显示窗口(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NotifyIcon1.Click, 显示窗口ToolStripMenuItem.Click
+        Me.Show()
+        If Me.WindowState = FormWindowState.Minimized Then Me.WindowState = FormWindowState.Normal
+        Me.Activate()
+    End Sub
+
+    Private Sub 日志中心ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 日志中心ToolStripMenuItem.Click
+        显示窗口(sender, e)
+        TabControl1.SelectedTab = 监控日志中心
+    End Sub
+
+    ' Closes through the form's closing, so the log is kept.
+    Private Sub 关闭程序ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 关闭程序ToolStripMenuItem.Click
+        Me.Close()
+    End Sub
+
+    ' The folder list's menu: open the selected folder (the other item removes it).
+    Private Sub ToolStripMenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem4.Click
+        If ListBox监控目录.SelectedIndex >= 0 Then Process.Start("explorer.exe", """" & ListBox监控目录.SelectedItem.ToString() & """")
+    End Sub
+
+    ' The file the selected row names; a rename row holds "old更名为:new", and new is the file now.
+    Private Function 选中文件() As String
+        If LogListView.SelectedItems.Count = 0 Then Return ""
+        Dim p As String = LogListView.SelectedItems(0).SubItems(1).Text
+        Dim i As Integer = p.LastIndexOf("更名为:")
+        If i >= 0 Then p = p.Substring(i + 4)
+        Return p
+    End Function
+
+    Private Sub 查看内容ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 查看内容ToolStripMenuItem.Click
+        If 选中文件() <> "" Then 查看文件(选中文件())
+    End Sub
+
+    Private Sub 打开目录ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 打开目录ToolStripMenuItem.Click
+        If 选中文件() <> "" Then Process.Start("explorer.exe", """" & Path.GetDirectoryName(选中文件()) & """")
+    End Sub
+
+    Private Sub 删除选中ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 删除选中ToolStripMenuItem.Click
+        For Each item As ListViewItem In LogListView.SelectedItems.Cast(Of ListViewItem).ToList()
+            LogListView.Items.Remove(item)
+        Next
+    End Sub
+
+    ' The monitor options are kept in the settings and read back at start.
+    Private Sub 保存选项(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox包含子目录.Click, CheckBox改名保护.Click, CheckBox木马特征.Click
+        写配置("Subdirs", IIf(CheckBox包含子目录.Checked, "1", "0"))
+        写配置("RenameProtect", IIf(CheckBox改名保护.Checked, "1", "0"))
+        写配置("MailOnTrojan", IIf(CheckBox木马特征.Checked, "1", "0"))
+    End Sub
+
+    Private Function 开机运行项() As RegistryKey
+        Return Registry.CurrentUser.CreateSubKey("Software\Microsoft\Windows\CurrentVersion\Run")
+    End Function
+
+    ' Adds the program to, or removes it from, the programs Windows runs at logon.
+    Private Sub CheckBox开机运行_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox开机运行.Click
+        Using run As RegistryKey = 开机运行项()
+            If CheckBox开机运行.Checked Then
+                run.SetValue(Application.ProductName, """" & Application.ExecutablePath & """")
+            Else
+                run.DeleteValue(Application.ProductName, False)
+            End If
+        End Using
+    End Sub
+
+    Private Sub Button发送Email设置_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button发送Email设置.Click
+        Dim mailForm As New Form3()
+        mailForm.Show()
+    End Sub
+
+    ''' <summary>
+    ''' Mails the rows gathered since the last mail when the schedule says so: 邮件方式 "0" every
+    ''' 邮件每隔 minutes, "1" once a day at 邮件时:邮件分. With no new rows nothing is sent.
+    ''' </summary>
+    Private Sub Timer发送邮件_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer发送邮件.Tick
+        If 邮件状态 <> "1" OrElse 收件人 = "" OrElse MailBody = "" Then Exit Sub
+        Dim last As New Date(CLng(LastCheckedTime))
+        Dim due As Date = last.AddMinutes(Val(邮件每隔))
+        If 邮件方式 = "1" Then due = Today.AddHours(Val(邮件时)).AddMinutes(Val(邮件分))
+        If Now >= due AndAlso last < due Then
+            LastCheckedTime = Now.Ticks.ToString()
+            Dim thread1 As New Thread(New ThreadStart(AddressOf 发送邮件))
+            thread1.Start()
+        End If
     End Sub
 
 End Class

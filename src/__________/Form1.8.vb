@@ -119,8 +119,11 @@ Partial Public Class Form1
 
     ' Shows the selected hit's text in a window of its own.
     Private Sub TSM_查杀_查看内容右键_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSM_查杀_查看内容右键.Click
-        If LB_查杀_结果.SelectedIndex < 0 Then Exit Sub
-        Dim f As String = LB_查杀_结果.SelectedItem.ToString()
+        If LB_查杀_结果.SelectedIndex >= 0 Then 查看文件(LB_查杀_结果.SelectedItem.ToString())
+    End Sub
+
+    ' Shows a file's text in a window of its own, or why it cannot be read.
+    Private Sub 查看文件(ByVal f As String)
         Try
             Using w As New Form With {.Text = f, .Size = New Size(640, 480), .StartPosition = FormStartPosition.CenterParent}
                 w.Controls.Add(New TextBox With {.Multiline = True, .ReadOnly = True, .ScrollBars = ScrollBars.Both, .Dock = DockStyle.Fill, .Text = File.ReadAllText(f, If(FileTools.FileHelper.GetFileEncoding(f), Encoding.Default))})
