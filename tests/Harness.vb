@@ -11,6 +11,14 @@ Imports 剑儿服务器木马监控器
 ''' </summary>
 Public Module Harness
     Private _form As Form1
+    ' The stand-in programs of this run record their calls here.
+    Private ReadOnly Stubs As String = StubFolder()
+
+    Private Function StubFolder() As String
+        Dim d As String = NewFolder()
+        Environment.SetEnvironmentVariable("GUARD_STUBS", d)
+        Return d
+    End Function
     Public SplashSeen As Boolean
 
     Public ReadOnly Property Main As Form1
@@ -21,7 +29,6 @@ Public Module Harness
     End Property
 
     Private Sub Start()
-        Environment.SetEnvironmentVariable("GUARD_STUBS", NewFolder())
         Dim t As New Thread(Sub() GetType(Form1).Assembly.EntryPoint.Invoke(Nothing, New Object() {New String() {}}))
         t.SetApartmentState(ApartmentState.STA)
         t.IsBackground = True
@@ -137,12 +144,12 @@ Public Module Harness
 
     ''' <summary>What the stand-in programs were asked since the last ClearCalls.</summary>
     Public Function Calls() As String()
-        Dim log As String = Path.Combine(Environment.GetEnvironmentVariable("GUARD_STUBS"), "calls.log")
+        Dim log As String = Path.Combine(Stubs, "calls.log")
         Return If(File.Exists(log), File.ReadAllLines(log), New String() {})
     End Function
 
     Public Sub ClearCalls()
-        File.Delete(Path.Combine(Environment.GetEnvironmentVariable("GUARD_STUBS"), "calls.log"))
+        File.Delete(Path.Combine(Stubs, "calls.log"))
     End Sub
 
     Public Sub Tick(ByVal t As Windows.Forms.Timer)

@@ -1,5 +1,3 @@
-Imports System.Reflection
-Imports System.Threading
 Imports System.Drawing
 Imports 剑儿服务器木马监控器
 
@@ -13,11 +11,9 @@ Public Class LogTabTests
 
     ' Adds a row, lets the save timer write it to the day's log and shows the log tab.
     Public Sub New()
-        ' Under Mono, Invoke runs on the calling thread until Form1 has finished loading (its
-        ' handle's thread is recorded then); wait for that, or timers started here never tick.
-        Assert.True(SpinWait.SpinUntil(Function() f.InvokeRequired, 60000))
+        ClearCalls()
         f.添加("kind", row, "note")
-        UI(Sub() GetType(Form1).GetMethod("Timer每隔5分钟保全日志_Tick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, New Object() {f, EventArgs.Empty}))
+        Tick(f.Timer每隔5分钟保全日志)
         UI(Sub() f.TabControl1.SelectedTab = f.监控日志中心)
         Assert.True(WaitFor(Function() f.ListBox日志列表.Items.Contains(today)))
     End Sub
@@ -62,7 +58,7 @@ Public Class LogTabTests
                Click(f.ListBox日志列表)
                f.BT_日志_停止加载日志.PerformClick()
            End Sub)
-        Thread.Sleep(500)
+        Threading.Thread.Sleep(500)
         Assert.False(UI(Function() f.Label日志加载中.Visible OrElse f.BT_日志_停止加载日志.Visible OrElse f.Timer打开日志.Enabled))
         Assert.Null(Field("LogLoadThread"))
         Assert.Equal(0, UI(Function() f.LogListView2.Items.Count))
@@ -89,19 +85,11 @@ Public Class LogTabTests
 
     <Fact>
     Public Sub NotepadOpensTheChosenLog()
-        Dim stubs As String = NewFolder()
-        Dim old As String = Environment.GetEnvironmentVariable("GUARD_STUBS")
-        Environment.SetEnvironmentVariable("GUARD_STUBS", stubs)
-        Try
-            Choose(today)
-            Click(f.Button_用记事本打开)
-            Click(f.ToolStripMenuItem7)
-            Dim log As String = Path.Combine(stubs, "calls.log")
-            Assert.True(WaitFor(Function() File.Exists(log) AndAlso File.ReadAllLines(log).Length = 2))
-            Assert.All(File.ReadAllLines(log), Sub(l) Assert.Equal("notepad.exe " & LogFile(today), l))
-        Finally
-            Environment.SetEnvironmentVariable("GUARD_STUBS", old)
-        End Try
+        Choose(today)
+        Click(f.Button_用记事本打开)
+        Click(f.ToolStripMenuItem7)
+        Assert.True(WaitFor(Function() Calls().Length = 2))
+        Assert.All(Calls(), Sub(l) Assert.Equal("notepad.exe " & LogFile(today), l))
     End Sub
 
     <Fact>
@@ -138,17 +126,13 @@ Public Class LogTabTests
 
     <Fact>
     Public Sub NothingChosenDoesNothing()
-        Dim stubs As String = NewFolder()
-        Dim old As String = Environment.GetEnvironmentVariable("GUARD_STUBS")
-        Environment.SetEnvironmentVariable("GUARD_STUBS", stubs)
         UI(Sub() f.ListBox日志列表.SelectedIndex = -1)
         Dim count As Integer = UI(Function() f.ListBox日志列表.Items.Count)
         For Each c As Object In New Object() {f.ListBox日志列表, f.ToolStripMenuItem8, f.ToolStripMenuItem7, f.ToolStripMenuItem6, f.Button_用记事本打开}
             Click(c)
         Next
-        Environment.SetEnvironmentVariable("GUARD_STUBS", old)
         Assert.False(UI(Function() f.BT_日志_停止加载日志.Visible OrElse Application.OpenForms.Cast(Of Form).Any(Function(x) x.Modal)))
         Assert.Equal(count, UI(Function() f.ListBox日志列表.Items.Count))
-        Assert.False(File.Exists(Path.Combine(stubs, "calls.log")))
+        Assert.Empty(Calls())
     End Sub
 End Class
