@@ -4,6 +4,7 @@ Imports System.Reflection
 Imports System.Threading
 Imports 剑儿服务器木马监控器
 
+<Collection("Program")>
 Public Class FeedbackTests
     ''' <summary>A server on a free 127.0.0.1 port: answers every request with page, keeps POST bodies.</summary>
     Private Shared Function Serve(ByVal page As String, ByVal posts As List(Of String)) As HttpListener

@@ -6,6 +6,22 @@ Imports 剑儿服务器木马监控器
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
+''' All tests share the running program; after the last one its window is disposed on its own
+''' thread, so that no finalizer reaches a closed X connection when the runner exits.
+''' </summary>
+<CollectionDefinition("Program")>
+Public Class ProgramCollection
+    Implements ICollectionFixture(Of ProgramCollection), IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Not Harness.Started Then Return
+        UI(Sub() Harness.Main.Dispose())
+        ' Mono's disposed tray icon would still be finalized, and reach X.
+        GC.SuppressFinalize(Harness.Main.NotifyIcon1)
+    End Sub
+End Class
+
+''' <summary>
 ''' Starts the program once, as its own entry point does, on a UI thread of its own, and lets
 ''' the tests act on Form1 there.
 ''' </summary>
@@ -20,6 +36,12 @@ Public Module Harness
         Return d
     End Function
     Public SplashSeen As Boolean
+
+    Public ReadOnly Property Started As Boolean
+        Get
+            Return _form IsNot Nothing
+        End Get
+    End Property
 
     Public ReadOnly Property Main As Form1
         Get
@@ -42,9 +64,6 @@ Public Module Harness
             Thread.Sleep(50)
         Loop
         Assert.NotNull(_form)
-        ' The program is still open when the runner exits; the tray icon's finalizer would then
-        ' reach a closed X connection.
-        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() GC.SuppressFinalize(_form.NotifyIcon1)
     End Sub
 
     Private Function OpenForms() As Form()

@@ -2,6 +2,7 @@ Imports System.Drawing
 Imports 剑儿服务器木马监控器
 
 ' The log tab (J16-J18) on log files the program writes itself (the save timer's Tick).
+<Collection("Program")>
 Public Class LogTabTests
     Implements IDisposable
 

@@ -3,6 +3,7 @@ Imports System.Net.Sockets
 Imports System.Threading
 Imports 剑儿服务器木马监控器
 
+<Collection("Program")>
 Public Class MonitorTests
     <Fact>
     Public Sub ProgramStartsWithSplashThenForm1WithSettingsRead()

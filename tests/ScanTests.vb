@@ -1,5 +1,6 @@
 Imports 剑儿服务器木马监控器
 
+<Collection("Program")>
 Public Class ScanTests
     <Fact>
     Public Sub AddAndClearScanFolders()

@@ -2,6 +2,7 @@ Imports Microsoft.Win32
 Imports 剑儿服务器木马监控器
 
 ' The server tools tab (J21-J25). Each test starts with an empty record of the stand-ins' calls.
+<Collection("Program")>
 Public Class ServerToolsTests
     Public Sub New()
         ClearCalls()

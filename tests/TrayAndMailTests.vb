@@ -5,6 +5,7 @@ Imports Microsoft.Win32
 Imports 剑儿服务器木马监控器
 
 ' The tray, the folder and row menus, the check boxes, the mail settings and the kept log (J2-J15).
+<Collection("Program")>
 Public Class TrayAndMailTests
     Public Sub New()
         ClearCalls()
