@@ -1,6 +1,6 @@
 /* Stand-in for the Windows kernel32 functions the program calls (Windows' own library is not
    to be had here). Built to libkernel32.so beside App.exe, where Mono finds it for
-   Lib "kernel32". Only these functions: INI read/write, folders, system info, memory, time. */
+   Lib "kernel32". Only these functions: INI read/write, the system folder, system info, memory, time. */
 #include <stdio.h>
 #include <stdlib.h>
 #include <string.h>
@@ -34,7 +34,7 @@ static char *trim(char *s)
     return s;
 }
 
-/* Section named by the line, or NULL when the line is not a section header. */
+/* True when the line is a section header: any one for a NULL name, else the named one. */
 static int is_section(const char *line, const char *name)
 {
     char buf[LINELEN], *p, *e;
@@ -112,11 +112,6 @@ int WritePrivateProfileStringA(const char *app, const char *key, const char *val
     }
     fclose(f);
     return 1;
-}
-
-void GetWindowsDirectory(char *out, int count)
-{
-    copy_out(out, count, "C:\\Windows");
 }
 
 void GetSystemDirectory(char *out, int count)
