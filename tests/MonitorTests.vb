@@ -126,6 +126,9 @@ Public Class MonitorTests
             Assert.True(WaitFor(Function() Not File.Exists(script) AndAlso Directory.GetFiles(dir, "shell.asp_*").Length = 1))
             Assert.True(server.Join(20000))
             Assert.Contains("admin@example.com", received)
+            Assert.True(UI(Function() f.Timer木马特征.Enabled))
+            Tick(f.Timer木马特征)
+            Assert.False(UI(Function() f.Timer木马特征.Enabled))
             Dim start As Integer = received.IndexOf(vbLf & vbLf) + 2
             Dim body As String = received.Substring(start, received.IndexOf(vbLf & "." & vbLf) - start).Replace(vbLf, "")
             Assert.Contains("shell.asp", Text.Encoding.UTF8.GetString(Convert.FromBase64String(body)))

@@ -95,6 +95,9 @@ Public Class TrayAndMailTests
         Assert.True(WaitFor(Function() Calls().Contains("explorer.exe " & dir)))
         Click(f.删除选中ToolStripMenuItem)
         Assert.Equal(0, UI(Function() f.LogListView.Items.Count))
+        f.添加("文件创建", file1, "")
+        Click(f.Button清空记录)
+        Assert.Equal(0, UI(Function() f.LogListView.Items.Count))
     End Sub
 
     <Fact>
