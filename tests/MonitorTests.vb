@@ -1,6 +1,7 @@
 Imports System.Net
 Imports System.Net.Sockets
 Imports System.Threading
+Imports System.Threading.Tasks
 Imports 剑儿服务器木马监控器
 
 <Collection("Program")>
@@ -108,10 +109,7 @@ Public Class MonitorTests
         Dim dir As String = Watch(f)
         Dim smtp As New TcpListener(IPAddress.Loopback, 0)
         smtp.Start()
-        Dim received As String = Nothing
-        Dim server As New Thread(Sub() received = ServeOneMail(smtp))
-        server.IsBackground = True
-        server.Start()
+        Dim mail As Task(Of String) = Task.Run(Function() ServeOneMail(smtp))
         UI(Sub()
                f.CheckBox改名保护.Checked = True
                f.CheckBox木马特征.Checked = True
@@ -124,7 +122,8 @@ Public Class MonitorTests
             File.WriteAllText(script, "<% EVAL(request(""x"")) %>")
             Assert.True(WaitFor(Function() Rows(f, "木马文件", "shell.asp") >= 1), Dump(f))
             Assert.True(WaitFor(Function() Not File.Exists(script) AndAlso Directory.GetFiles(dir, "shell.asp_*").Length = 1))
-            Assert.True(server.Join(20000))
+            Assert.True(mail.Wait(20000))
+            Dim received As String = mail.Result
             Assert.Contains("admin@example.com", received)
             Assert.True(UI(Function() f.Timer木马特征.Enabled))
             Tick(f.Timer木马特征)
@@ -187,7 +186,7 @@ Public Class MonitorTests
                End Sub)
             Assert.EndsWith("|NewSignature1", UI(Function() f.特征码))
             Assert.False(UI(Function() f.删除))
-            Dim ini As String = File.ReadAllText(Path.Combine(Path.GetDirectoryName(GetType(Form1).Assembly.Location), "config.ini"))
+            Dim ini As String = File.ReadAllText(CStr(Field("ConfigFilePath")))
             Assert.Contains("|NewSignature1", ini)
             Assert.Contains("Delete=0", ini)
         Finally

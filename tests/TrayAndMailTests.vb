@@ -1,6 +1,7 @@
 Imports System.Net
 Imports System.Net.Sockets
 Imports System.Threading
+Imports System.Threading.Tasks
 Imports Microsoft.Win32
 Imports 剑儿服务器木马监控器
 
@@ -12,7 +13,7 @@ Public Class TrayAndMailTests
     End Sub
 
     Private Shared Function Ini() As String
-        Return File.ReadAllText(Path.Combine(Path.GetDirectoryName(GetType(Form1).Assembly.Location), "config.ini"))
+        Return File.ReadAllText(CStr(Field("ConfigFilePath")))
     End Function
 
     <Fact>
@@ -153,7 +154,7 @@ Public Class TrayAndMailTests
             Assert.Equal({"2525", "ops@example.com", "1", "1", "7"}, UI(Function() {f.smtpPort, f.收件人, f.邮件状态, f.邮件方式, f.邮件时}))
             Assert.Contains("Recipient=ops@example.com", Ini())
         Finally
-            File.WriteAllText(Path.Combine(Path.GetDirectoryName(GetType(Form1).Assembly.Location), "config.ini"), before)
+            File.WriteAllText(CStr(Field("ConfigFilePath")), before)
             UI(Sub() f.读取设置())
         End Try
     End Sub
@@ -163,10 +164,7 @@ Public Class TrayAndMailTests
         Dim f As Form1 = Harness.Main
         Dim smtp As New TcpListener(IPAddress.Loopback, 0)
         smtp.Start()
-        Dim received As String = Nothing
-        Dim server As New Thread(Sub() received = MonitorTests.ServeOneMail(smtp))
-        server.IsBackground = True
-        server.Start()
+        Dim mail As Task(Of String) = Task.Run(Function() MonitorTests.ServeOneMail(smtp))
         Dim lastSent As Reflection.FieldInfo = GetType(Form1).GetField("LastCheckedTime", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
         Try
             UI(Sub()
@@ -181,10 +179,11 @@ Public Class TrayAndMailTests
                End Sub)
             Tick(f.Timer发送邮件)
             Thread.Sleep(500)
-            Assert.Null(received)
+            Assert.False(mail.IsCompleted)
             UI(Sub() lastSent.SetValue(f, Now.AddMinutes(-11).Ticks.ToString()))
             Tick(f.Timer发送邮件)
-            Assert.True(server.Join(20000))
+            Assert.True(mail.Wait(20000))
+            Dim received As String = mail.Result
             Assert.Contains("ops@example.com", received)
         Finally
             smtp.Stop()

@@ -105,11 +105,20 @@ Partial Public Class Form1
     End Sub
 
     Private Sub AddDirectoryClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button添加目录.Click, 添加目录ToolStripMenuItem.Click
+        添加目录到(ListBox监控目录)
+    End Sub
+
+    ' Adds the folder chosen in folderBrowserDialog1 to the list, once.
+    Private Sub 添加目录到(ByVal list As ListBox)
         If folderBrowserDialog1.ShowDialog() = DialogResult.OK AndAlso folderBrowserDialog1.SelectedPath <> "" Then
-            If Not ListBox监控目录.Items.Contains(folderBrowserDialog1.SelectedPath) Then
-                ListBox监控目录.Items.Add(folderBrowserDialog1.SelectedPath)
+            If Not list.Items.Contains(folderBrowserDialog1.SelectedPath) Then
+                list.Items.Add(folderBrowserDialog1.SelectedPath)
             End If
         End If
+    End Sub
+
+    Private Sub 在资源管理器中打开(ByVal folder As String)
+        Process.Start("explorer.exe", """" & folder & """")
     End Sub
 
     Private Sub Button删除选中_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button删除选中.Click, ToolStripMenuItem5.Click
@@ -193,7 +202,7 @@ Partial Public Class Form1
 
     ' The folder list's menu: open the selected folder (the other item removes it).
     Private Sub ToolStripMenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem4.Click
-        If ListBox监控目录.SelectedIndex >= 0 Then Process.Start("explorer.exe", """" & ListBox监控目录.SelectedItem.ToString() & """")
+        If ListBox监控目录.SelectedIndex >= 0 Then 在资源管理器中打开(ListBox监控目录.SelectedItem.ToString())
     End Sub
 
     ' The file the selected row names; a rename row holds "old更名为:new", and new is the file now.
@@ -206,11 +215,13 @@ Partial Public Class Form1
     End Function
 
     Private Sub 查看内容ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 查看内容ToolStripMenuItem.Click
-        If 选中文件() <> "" Then 查看文件(选中文件())
+        Dim file As String = 选中文件()
+        If file <> "" Then 查看文件(file)
     End Sub
 
     Private Sub 打开目录ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 打开目录ToolStripMenuItem.Click
-        If 选中文件() <> "" Then Process.Start("explorer.exe", """" & Path.GetDirectoryName(选中文件()) & """")
+        Dim file As String = 选中文件()
+        If file <> "" Then 在资源管理器中打开(Path.GetDirectoryName(file))
     End Sub
 
     Private Sub 删除选中ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 删除选中ToolStripMenuItem.Click

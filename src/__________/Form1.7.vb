@@ -113,7 +113,8 @@ Partial Public Class Form1
     End Sub
 
     Private Sub 用记事本打开日志(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem7.Click, Button_用记事本打开.Click
-        If 日志文件() IsNot Nothing Then Process.Start("notepad.exe", """" & 日志文件() & """")
+        Dim file As String = 日志文件()
+        If file IsNot Nothing Then Process.Start("notepad.exe", """" & file & """")
     End Sub
 
     Private Sub ToolStripMenuItem6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem6.Click

@@ -14,11 +14,7 @@ Partial Public Class Form1
     Dim 待查杀文件 As List(Of String)
 
     Private Sub BT_查杀_添加目录_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_查杀_添加目录.Click
-        If folderBrowserDialog1.ShowDialog() = DialogResult.OK AndAlso folderBrowserDialog1.SelectedPath <> "" Then
-            If Not LB_查杀_目录.Items.Contains(folderBrowserDialog1.SelectedPath) Then
-                LB_查杀_目录.Items.Add(folderBrowserDialog1.SelectedPath)
-            End If
-        End If
+        添加目录到(LB_查杀_目录)
     End Sub
 
     Private Sub BT_查杀_清空目录_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_查杀_清空目录.Click
@@ -135,7 +131,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub TSM_查杀_打开目录右键_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSM_查杀_打开目录右键.Click
-        If LB_查杀_结果.SelectedIndex >= 0 Then Process.Start("explorer.exe", """" & Path.GetDirectoryName(LB_查杀_结果.SelectedItem.ToString()) & """")
+        If LB_查杀_结果.SelectedIndex >= 0 Then 在资源管理器中打开(Path.GetDirectoryName(LB_查杀_结果.SelectedItem.ToString()))
     End Sub
 
 End Class
