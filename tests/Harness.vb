@@ -106,9 +106,22 @@ Public Module Harness
                          done.Set()
                      End Sub)
         If Not wait Then Return Nothing
-        done.WaitOne()
+        If Not done.WaitOne(TimeSpan.FromSeconds(60)) Then
+            ' A window nobody expected (a message box) holds the call: close it, and fail.
+            Throw New TimeoutException("No answer from the UI thread; open: " & CStr(Main.Invoke(New Func(Of String)(AddressOf CloseModals))))
+        End If
         If failure IsNot Nothing Then Throw failure
         Return result
+    End Function
+
+    Private Function CloseModals() As String
+        Dim shown As New List(Of String)
+        For Each d As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToArray()
+            Dim text As FieldInfo = d.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+            shown.Add(d.Text & " " & If(text Is Nothing, "", CStr(text.GetValue(d))))
+            d.DialogResult = DialogResult.Cancel
+        Next
+        Return String.Join("; ", shown)
     End Function
 
     Public Function UI(Of T)(ByVal f As Func(Of T)) As T

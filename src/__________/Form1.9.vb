@@ -169,8 +169,9 @@ Partial Public Class Form1
                 Next
                 Thread.Sleep(500)
             End If
-            CpuUsagePercent = CInt(CpuCounters.Average(Function(c) c.NextValue()))
-            ProgressBarCPU管理.Value = Math.Min(100, CpuUsagePercent)
+            ' Mono's counters may give a value a little below 0.
+            CpuUsagePercent = Math.Max(0, Math.Min(100, CInt(CpuCounters.Average(Function(c) c.NextValue()))))
+            ProgressBarCPU管理.Value = CpuUsagePercent
             LabelCPU管理.Text = "CPU " & CpuUsagePercent & "%（" & CpuCoreCount & " 核）"
         Catch ex As Exception
             MsgBox(ex.Message)
