@@ -1,6 +1,5 @@
 Imports System.Net
 Imports System.Net.Sockets
-Imports System.Reflection
 Imports System.Threading
 Imports 剑儿服务器木马监控器
 
@@ -34,11 +33,6 @@ Public Class FeedbackTests
         Return h
     End Function
 
-    ''' <summary>The text of a message box (Mono's MessageBoxForm keeps it in msgbox_text).</summary>
-    Private Shared Function Shown(ByVal d As Form) As String
-        Return CStr(UI(Function() d.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(d)))
-    End Function
-
     <Fact>
     Public Sub FeedbackRefusesEmptyTextThenSendsQQAndText()
         Dim f As Form1 = Harness.Main
@@ -60,7 +54,7 @@ Public Class FeedbackTests
             UI(Sub() f.TextBox反馈内容.Text = "升级后 监控正常&好用")
             Post(Sub() Click(f.Button1))
             d = Dialog()
-            Assert.DoesNotContain("失败", Shown(d))
+            Assert.DoesNotContain("失败", UI(Function() BoxText(d)))
             CloseDialog(d, DialogResult.OK)
             Assert.Equal("qq=12345&content=升级后 监控正常&好用", Assert.Single(posts))
         Finally
@@ -106,7 +100,7 @@ Public Class FeedbackTests
         Dim f As Form1 = Harness.Main
         Post(Sub() Click(f.ToolStripStatusLabel1))
         Dim d As Form = Dialog()
-        Assert.Contains(UI(Function() f.读配置("HomeUrl", "")), Shown(d))
+        Assert.Contains(UI(Function() f.读配置("HomeUrl", "")), UI(Function() BoxText(d)))
         CloseDialog(d, DialogResult.OK)
     End Sub
 

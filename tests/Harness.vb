@@ -114,11 +114,16 @@ Public Module Harness
         Return result
     End Function
 
+    ''' <summary>The text of a message box (Mono's MessageBoxForm keeps it in msgbox_text), else "". On the UI thread.</summary>
+    Public Function BoxText(ByVal d As Form) As String
+        Dim text As FieldInfo = d.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+        Return If(text Is Nothing, "", CStr(text.GetValue(d)))
+    End Function
+
     Private Function CloseModals() As String
         Dim shown As New List(Of String)
         For Each d As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToArray()
-            Dim text As FieldInfo = d.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
-            shown.Add(d.Text & " " & If(text Is Nothing, "", CStr(text.GetValue(d))))
+            shown.Add(d.Text & " " & BoxText(d))
             d.DialogResult = DialogResult.Cancel
         Next
         Return String.Join("; ", shown)
