@@ -70,15 +70,21 @@ Public Class FeedbackTests
     Public Sub UpdateCheckShowsNoticeAndNewerVersion()
         Dim f As Form1 = Harness.Main
         Dim h As HttpListener = Serve("<html><version>99.1</version><notice>公告：新版发布</notice></html>", New List(Of String))
+        Dim same As HttpListener = Serve("<html><version>1.2.5</version><notice>公告：同一版本</notice></html>", New List(Of String))
         Dim old As String = UI(Function() f.读配置("UpdateUrl", ""))
         Dim oldTexts As String() = UI(Function() New String() {f.软件公告.Text, f.版本.Text})
         Dim timer As System.Windows.Forms.Timer = f.Timer定时检测版本
         Try
             Assert.True(UI(Function() timer.Enabled))
+            ' The program's own version, 1.2.5, is not newer: only the notice shows.
             UI(Sub()
-                   f.写配置("UpdateUrl", h.Prefixes.First() & "update.htm")
+                   f.写配置("UpdateUrl", same.Prefixes.First() & "update.htm")
                    timer.Interval = 100
                End Sub)
+            Assert.True(WaitFor(Function() f.软件公告.Text = "公告：同一版本"))
+            Assert.False(UI(Function() f.版本.Visible))
+            UI(Sub() f.写配置("UpdateUrl", h.Prefixes.First() & "update.htm"))
+            Tick(timer)
             Assert.True(WaitFor(Function() f.版本.Visible))
             Assert.Equal("公告：新版发布", UI(Function() f.软件公告.Text))
             Assert.Contains("99.1", UI(Function() f.版本.Text))
@@ -91,6 +97,7 @@ Public Class FeedbackTests
                    f.版本.Visible = False
                End Sub)
             h.Close()
+            same.Close()
         End Try
     End Sub
 

@@ -51,11 +51,23 @@ Public Class TrayAndMailTests
                                                   e.Cancel = True
                                               End Sub
         UI(Sub() AddHandler f.FormClosing, keep)
+        Dim row As String = "/site/" & Guid.NewGuid().ToString("N") & ".txt"
         Try
+            UI(Sub() f.添加("文件创建", row, ""))
             Click(f.关闭程序ToolStripMenuItem)
             Assert.True(closing)
+            ' What follows a close: the row just logged is kept, and the tray icon is down.
+            UI(Sub()
+                   GetType(Form).GetMethod("OnFormClosed", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, New Object() {New FormClosedEventArgs(CloseReason.UserClosing)})
+               End Sub)
+            Dim day As String = Path.Combine(CStr(Field("LogFilePath")), Now.ToString("yyyy-MM-dd") & ".log")
+            Assert.Contains(File.ReadAllLines(day), Function(l) l.StartsWith("文件创建" & vbTab & row & vbTab))
+            Assert.False(UI(Function() f.NotifyIcon1.Visible))
         Finally
-            UI(Sub() RemoveHandler f.FormClosing, keep)
+            UI(Sub()
+                   RemoveHandler f.FormClosing, keep
+                   f.NotifyIcon1.Visible = True
+               End Sub)
         End Try
     End Sub
 

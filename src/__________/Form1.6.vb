@@ -183,6 +183,13 @@ Partial Public Class Form1
         End Try
     End Sub
 
+    ' Once the form has closed (SaveLogAndExit did not end the process), the rows not yet written
+    ' go to the day's log, and the tray icon comes down while the window system is still there.
+    Private Sub 关闭后保全日志(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
+        Timer每隔5分钟保全日志_Tick(sender, e)
+        NotifyIcon1.Visible = False
+    End Sub
+
     ' The tray icon and its menu show the window again.
     Private Sub 显示窗口(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NotifyIcon1.Click, 显示窗口ToolStripMenuItem.Click
         Me.Show()
