@@ -16,6 +16,11 @@ Public Class TrayAndMailTests
         Return File.ReadAllText(CStr(Field("ConfigFilePath")))
     End Function
 
+    ' The day's log file, which the save timer writes.
+    Private Shared Function DayLog() As String
+        Return Path.Combine(CStr(Field("LogFilePath")), Now.ToString("yyyy-MM-dd") & ".log")
+    End Function
+
     <Fact>
     Public Sub TrayMenuStartsStopsAddsAndOpensSettings()
         Dim f As Form1 = Harness.Main
@@ -60,8 +65,7 @@ Public Class TrayAndMailTests
             UI(Sub()
                    GetType(Form).GetMethod("OnFormClosed", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, New Object() {New FormClosedEventArgs(CloseReason.UserClosing)})
                End Sub)
-            Dim day As String = Path.Combine(CStr(Field("LogFilePath")), Now.ToString("yyyy-MM-dd") & ".log")
-            Assert.Contains(File.ReadAllLines(day), Function(l) l.StartsWith("文件创建" & vbTab & row & vbTab))
+            Assert.Contains(File.ReadAllLines(DayLog()), Function(l) l.StartsWith("文件创建" & vbTab & row & vbTab))
             Assert.False(UI(Function() f.NotifyIcon1.Visible))
         Finally
             UI(Sub()
@@ -210,7 +214,6 @@ Public Class TrayAndMailTests
         UI(Sub() f.添加("文件创建", row, ""))
         Tick(f.Timer每隔5分钟保全日志)
         Tick(f.Timer每隔5分钟保全日志)
-        Dim day As String = Path.Combine(CStr(Field("LogFilePath")), Now.ToString("yyyy-MM-dd") & ".log")
-        Assert.Single(File.ReadAllLines(day).Where(Function(l) l.StartsWith("文件创建" & vbTab & row & vbTab)))
+        Assert.Single(File.ReadAllLines(DayLog()).Where(Function(l) l.StartsWith("文件创建" & vbTab & row & vbTab)))
     End Sub
 End Class
