@@ -110,6 +110,7 @@ Public Class MonitorTests
         Dim smtp As New TcpListener(IPAddress.Loopback, 0)
         smtp.Start()
         Dim mail As Task(Of String) = Task.Run(Function() ServeOneMail(smtp))
+        Dim held As String = Nothing
         UI(Sub()
                f.CheckBox改名保护.Checked = True
                f.CheckBox木马特征.Checked = True
@@ -126,12 +127,29 @@ Public Class MonitorTests
             Dim received As String = mail.Result
             Assert.Contains("admin@example.com", received)
             Assert.True(UI(Function() f.Timer木马特征.Enabled))
+            ' The script suffix is matched in any letter case (the mail pause is still on).
+            Dim upper As String = Path.Combine(dir, "UP.ASP")
+            File.WriteAllText(upper, "<% EVAL(request(""x"")) %>")
+            Assert.True(WaitFor(Function() Rows(f, "木马文件", "UP.ASP") >= 1 AndAlso Not File.Exists(upper)), Dump(f))
             Tick(f.Timer木马特征)
             Assert.False(UI(Function() f.Timer木马特征.Enabled))
             Dim start As Integer = received.IndexOf(vbLf & vbLf) + 2
             Dim body As String = received.Substring(start, received.IndexOf(vbLf & "." & vbLf) - start).Replace(vbLf, "")
             Assert.Contains("shell.asp", Text.Encoding.UTF8.GetString(Convert.FromBase64String(body)))
+
+            ' A backdoor that may not be moved keeps its name, is noted and mailed, and is not
+            ' logged again as an ordinary rename.
+            held = Path.Combine(NewFolder(), "held.asp")
+            File.WriteAllText(held, "<% EVAL(request(""x"")) %>")
+            Chattr("+i", held)
+            mail = Task.Run(Function() ServeOneMail(smtp))
+            UI(Sub() f.更名文件(Nothing, New RenamedEventArgs(WatcherChangeTypes.Renamed, Path.GetDirectoryName(held), "held.asp", "old.txt")))
+            Assert.Equal(0, Rows(f, "目录更名", "held.asp"))
+            Assert.Equal(2, Rows(f, "木马文件", "held.asp"))
+            Assert.True(File.Exists(held))
+            Assert.True(mail.Wait(20000))
         Finally
+            If held IsNot Nothing Then Chattr("-i", held)
             smtp.Stop()
             UI(Sub()
                    f.CheckBox改名保护.Checked = False
@@ -140,6 +158,11 @@ Public Class MonitorTests
                    f.Timer木马特征.Enabled = False
                End Sub)
         End Try
+    End Sub
+
+    ' Sets or clears a file attribute: an immutable file may not be moved, even by root.
+    Private Shared Sub Chattr(ByVal flag As String, ByVal file As String)
+        Process.Start(New ProcessStartInfo("chattr", flag & " """ & file & """") With {.UseShellExecute = False}).WaitForExit()
     End Sub
 
     ''' <summary>A minimal SMTP server: takes one message and returns what was sent.</summary>

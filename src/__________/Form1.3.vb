@@ -29,11 +29,11 @@ Partial Public Class Form1
                 Dim 打火机, 开源 As String
                 开源 = Path.GetExtension(bj)
                 打火机 = ""
-                ' 木马监控后缀 is a "|"-separated list. A match is any substring of the extension, so
-                ' ".asp" also matches ".aspx". Empty entries are skipped because an empty string
-                ' would match every extension.
+                ' 木马监控后缀 is a "|"-separated list. A match is any substring of the extension, in
+                ' any letter case, so ".asp" also matches ".aspx" and ".ASP". Empty entries are skipped
+                ' because an empty string would match every extension.
                 For a As Integer = 0 To 木马监控后缀.Split("|").Length - 1
-                    If 开源.LastIndexOf(木马监控后缀.Split("|")(a).ToString) >= 0 And 木马监控后缀.Split("|")(a).ToString <> "" Then
+                    If 开源.LastIndexOf(木马监控后缀.Split("|")(a).ToString, StringComparison.OrdinalIgnoreCase) >= 0 And 木马监控后缀.Split("|")(a).ToString <> "" Then
                         打火机 = "文件"
                         Exit For
                     End If
@@ -76,8 +76,13 @@ Partial Public Class Form1
                         ' The renamed file gets a new extension so the server no longer runs it as
                         ' a script.
                         If CheckBox改名保护.Checked = True Then
-                            System.IO.File.Move(bj, bj & "_" & Now.Year.ToString & Now.Hour.ToString & Now.Minute.ToString & Now.Second.ToString & Now.Millisecond.ToString & ".剑儿木马")
-                            bj = bj & "_" & Now.Year.ToString & Now.Hour.ToString & Now.Minute.ToString & Now.Second.ToString & Now.Millisecond.ToString & "_.剑儿木马"
+                            Try
+                                System.IO.File.Move(bj, bj & "_" & Now.Year.ToString & Now.Hour.ToString & Now.Minute.ToString & Now.Second.ToString & Now.Millisecond.ToString & ".剑儿木马")
+                                bj = bj & "_" & Now.Year.ToString & Now.Hour.ToString & Now.Minute.ToString & Now.Second.ToString & Now.Millisecond.ToString & "_.剑儿木马"
+                            Catch ex As Exception
+                                ' A refused move (the file is held or protected) is noted, and the mail still goes.
+                                添加("木马文件", bj, ex.Message)
+                            End Try
                         End If
                         ' The mail is sent on its own thread so the watcher is not held up.
                         ' Enabling Timer木马特征 blocks further mails until that timer is turned off
@@ -151,7 +156,7 @@ Partial Public Class Form1
                 开源 = Path.GetExtension(cj)
                 打火机 = ""
                 For a As Integer = 0 To 木马监控后缀.Split("|").Length - 1
-                    If 开源.LastIndexOf(木马监控后缀.Split("|")(a).ToString) >= 0 And 木马监控后缀.Split("|")(a).ToString <> "" Then
+                    If 开源.LastIndexOf(木马监控后缀.Split("|")(a).ToString, StringComparison.OrdinalIgnoreCase) >= 0 And 木马监控后缀.Split("|")(a).ToString <> "" Then
                         打火机 = "文件"
                         Exit For
                     End If
@@ -186,8 +191,13 @@ Partial Public Class Form1
                         Timer1.Enabled = True
                         AlertRaised = 1
                         If CheckBox改名保护.Checked = True Then
-                            System.IO.File.Move(cj, cj & "_" & Now.Year.ToString & Now.Hour.ToString & Now.Minute.ToString & Now.Second.ToString & Now.Millisecond.ToString & ".剑儿木马")
-                            cj = cj & "_" & Now.Year.ToString & Now.Hour.ToString & Now.Minute.ToString & Now.Second.ToString & Now.Millisecond.ToString & "_.剑儿木马"
+                            Try
+                                System.IO.File.Move(cj, cj & "_" & Now.Year.ToString & Now.Hour.ToString & Now.Minute.ToString & Now.Second.ToString & Now.Millisecond.ToString & ".剑儿木马")
+                                cj = cj & "_" & Now.Year.ToString & Now.Hour.ToString & Now.Minute.ToString & Now.Second.ToString & Now.Millisecond.ToString & "_.剑儿木马"
+                            Catch ex As Exception
+                                ' A refused move (the file is held or protected) is noted, and the mail still goes.
+                                添加("木马文件", cj, ex.Message)
+                            End Try
                         End If
                         If CheckBox木马特征.Checked = True And 收件人.ToString <> "" And Timer木马特征.Enabled = False Then
                             Dim thread1 As New Thread(New ThreadStart(AddressOf 发送邮件))
@@ -269,7 +279,7 @@ Partial Public Class Form1
                     开源 = Path.GetExtension(bj)
                     打火机 = ""
                     For a As Integer = 0 To 木马监控后缀.Split("|").Length - 1
-                        If 开源.LastIndexOf(木马监控后缀.Split("|")(a).ToString) >= 0 And 木马监控后缀.Split("|")(a).ToString <> "" Then
+                        If 开源.LastIndexOf(木马监控后缀.Split("|")(a).ToString, StringComparison.OrdinalIgnoreCase) >= 0 And 木马监控后缀.Split("|")(a).ToString <> "" Then
                             打火机 = "文件"
                             Exit For
                         End If
@@ -303,8 +313,13 @@ Partial Public Class Form1
                             Timer1.Enabled = True
                             AlertRaised = 1
                             If CheckBox改名保护.Checked = True Then
-                                System.IO.File.Move(bj, bj & "_" & Now.Year.ToString & Now.Hour.ToString & Now.Minute.ToString & Now.Second.ToString & Now.Millisecond.ToString & ".剑儿木马")
-                                bj = bj & "_" & Now.Year.ToString & Now.Hour.ToString & Now.Minute.ToString & Now.Second.ToString & Now.Millisecond.ToString & "_.剑儿木马"
+                                Try
+                                    System.IO.File.Move(bj, bj & "_" & Now.Year.ToString & Now.Hour.ToString & Now.Minute.ToString & Now.Second.ToString & Now.Millisecond.ToString & ".剑儿木马")
+                                    bj = bj & "_" & Now.Year.ToString & Now.Hour.ToString & Now.Minute.ToString & Now.Second.ToString & Now.Millisecond.ToString & "_.剑儿木马"
+                                Catch ex As Exception
+                                    ' A refused move (the file is held or protected) is noted, and the mail still goes.
+                                    添加("木马文件", bj, ex.Message)
+                                End Try
                             End If
                             If CheckBox木马特征.Checked = True And 收件人.ToString <> "" And Timer木马特征.Enabled = False Then
                                 Dim thread1 As New Thread(New ThreadStart(AddressOf 发送邮件))
