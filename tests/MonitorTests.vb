@@ -10,7 +10,7 @@ Public Class MonitorTests
     Public Sub ProgramStartsWithSplashThenForm1WithSettingsRead()
         Dim f As Form1 = Harness.Main
         Assert.True(Harness.SplashSeen)
-        Assert.NotNull(Field("MonitoredPaths"))
+        Assert.NotNull(Field("Watchers"))
         Assert.Contains(".asp", UI(Function() f.木马监控后缀))
     End Sub
 

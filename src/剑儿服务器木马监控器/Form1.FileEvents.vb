@@ -20,30 +20,30 @@ Partial Public Class Form1
     ''' Handles a renamed file. A script-type file is scanned for a backdoor signature first, and
     ''' every other rename is logged according to the exclude list and then the include list.
     ''' </summary>
-    Public Sub 更名文件(ByVal source As Object, ByVal ByVale As System.IO.RenamedEventArgs)
+    Public Sub 更名文件(ByVal source As Object, ByVal e As System.IO.RenamedEventArgs)
         Try
-            Dim 了解 As Integer = 0
-            Dim bj As String = ByVale.FullPath.ToString
-            Dim 服务器 As String = ""
+            Dim excluded As Integer = 0
+            Dim fullPath As String = e.FullPath
+            Dim note As String = ""
             Try
-                Dim 打火机, 开源 As String
-                开源 = Path.GetExtension(bj)
-                打火机 = ""
+                Dim scriptType, extension As String
+                extension = Path.GetExtension(fullPath)
+                scriptType = ""
                 ' 木马监控后缀 is a "|"-separated list. A match is any substring of the extension, in
                 ' any letter case, so ".asp" also matches ".aspx" and ".ASP". Empty entries are skipped
                 ' because an empty string would match every extension.
                 For a As Integer = 0 To 木马监控后缀.Split("|").Length - 1
-                    If 开源.LastIndexOf(木马监控后缀.Split("|")(a).ToString, StringComparison.OrdinalIgnoreCase) >= 0 And 木马监控后缀.Split("|")(a).ToString <> "" Then
-                        打火机 = "文件"
+                    If extension.LastIndexOf(木马监控后缀.Split("|")(a), StringComparison.OrdinalIgnoreCase) >= 0 And 木马监控后缀.Split("|")(a) <> "" Then
+                        scriptType = "文件"
                         Exit For
                     End If
                 Next
-                If 打火机 = "文件" Then
+                If scriptType = "文件" Then
                     Dim trycount = 0
                     ' Waits while the writer still holds the file, polling every 2 seconds for at
                     ' most 61 tries (about two minutes). After that it reads anyway, and a failed
                     ' read lands in the Catch below.
-                    Do While FileTools.FileHelper.IsFileInUse(bj)
+                    Do While FileTools.FileHelper.IsFileInUse(fullPath)
                         Thread.Sleep(2000)
                         trycount += 1
                         If trycount > 60 Then
@@ -57,37 +57,37 @@ Partial Public Class Form1
 
                     ' When no encoding is detected, the system ANSI code page is used so the read
                     ' can still go ahead.
-                    encode = FileTools.FileHelper.GetFileEncoding(bj)
+                    encode = FileTools.FileHelper.GetFileEncoding(fullPath)
                     If encode Is Nothing Then
                         encode = System.Text.Encoding.Default
                     End If
-                    txt = FileIO.FileSystem.ReadAllText(bj, encode)
+                    txt = FileIO.FileSystem.ReadAllText(fullPath, encode)
 
                     ' A non-empty match result means a signature was found.
-                    If FileTools.FileHelper.MatchSignature(txt, 特征码).ToString <> "" Then
+                    If FileTools.FileHelper.MatchSignature(txt, 特征码) <> "" Then
                         Me.NotifyIcon1.BalloonTipIcon = ToolTipIcon.Error '弹窗信息的图标
                         Me.NotifyIcon1.BalloonTipTitle = "剑儿木马监控 警告！"
-                        Me.NotifyIcon1.BalloonTipText = "发现木马后门文件！" & bj
+                        Me.NotifyIcon1.BalloonTipText = "发现木马后门文件！" & fullPath
                         Me.NotifyIcon1.ShowBalloonTip(2000)
-                        服务器 = "木马大盾发现木马文件改变已经系统文件保护还原功能"
-                        添加("木马文件", bj, 服务器)
+                        note = "木马大盾发现木马文件改变已经系统文件保护还原功能"
+                        添加("木马文件", fullPath, note)
                         Timer1.Enabled = True
                         AlertRaised = 1
                         ' The renamed file gets a new extension so the server no longer runs it as
                         ' a script.
                         If CheckBox改名保护.Checked = True Then
                             Try
-                                System.IO.File.Move(bj, bj & "_" & Now.Year.ToString & Now.Hour.ToString & Now.Minute.ToString & Now.Second.ToString & Now.Millisecond.ToString & ".剑儿木马")
-                                bj = bj & "_" & Now.Year.ToString & Now.Hour.ToString & Now.Minute.ToString & Now.Second.ToString & Now.Millisecond.ToString & "_.剑儿木马"
+                                System.IO.File.Move(fullPath, fullPath & "_" & Now.Year.ToString & Now.Hour.ToString & Now.Minute.ToString & Now.Second.ToString & Now.Millisecond.ToString & ".剑儿木马")
+                                fullPath = fullPath & "_" & Now.Year.ToString & Now.Hour.ToString & Now.Minute.ToString & Now.Second.ToString & Now.Millisecond.ToString & "_.剑儿木马"
                             Catch ex As Exception
                                 ' A refused move (the file is held or protected) is noted, and the mail still goes.
-                                添加("木马文件", bj, ex.Message)
+                                添加("木马文件", fullPath, ex.Message)
                             End Try
                         End If
                         ' The mail is sent on its own thread so the watcher is not held up.
                         ' Enabling Timer木马特征 blocks further mails until that timer is turned off
                         ' again.
-                        If CheckBox木马特征.Checked = True And 收件人.ToString <> "" And Timer木马特征.Enabled = False Then
+                        If CheckBox木马特征.Checked = True And 收件人 <> "" And Timer木马特征.Enabled = False Then
                             Dim thread1 As New Thread(New ThreadStart(AddressOf 发送邮件))
                             thread1.Start()
                             Timer木马特征.Enabled = True
@@ -104,28 +104,28 @@ Partial Public Class Form1
             ' read, because the Catch above swallows read errors.
             Dim 过虑名称() = 过虑列表.Split("|")
             Dim 过虑目录() = 过虑列表no.Split("|")
-            If 过虑列表no.ToString <> "" Then
+            If 过虑列表no <> "" Then
 
                 For b As Integer = 0 To 过虑目录.Length - 1
                     ' Exclude entries are "|"-separated substrings of the full path. Only a match
                     ' after the first character counts (index > 0). Any match ends the handler
                     ' without logging.
-                    If (ByVale.FullPath.ToString.LastIndexOf(过虑目录(b).ToString)) > 0 And 过虑目录(b).ToString <> "" Then
-                        了解 = 1
+                    If (e.FullPath.LastIndexOf(过虑目录(b))) > 0 And 过虑目录(b) <> "" Then
+                        excluded = 1
                         Exit Sub
                     End If
                 Next
             End If
-            If 了解 = 1 Then
+            If excluded = 1 Then
                 Exit Sub
             End If
             ' If the include list is empty, every rename that was not excluded is logged.
             ' Otherwise only paths containing a non-empty include entry are logged.
-            If 过虑列表.ToString <> "" And 了解 = 0 Then
+            If 过虑列表 <> "" And excluded = 0 Then
                 For I As Integer = 0 To 过虑名称.Length - 1
-                    If 过虑名称(I).ToString <> "" Then
-                        If ByVale.FullPath.ToString.LastIndexOf(过虑名称(I).ToString) > 0 Then
-                            添加("目录更名", ByVale.OldFullPath & "更名为:" & ByVale.FullPath.ToString, 服务器)
+                    If 过虑名称(I) <> "" Then
+                        If e.FullPath.LastIndexOf(过虑名称(I)) > 0 Then
+                            添加("目录更名", e.OldFullPath & "更名为:" & e.FullPath, note)
                             Timer1.Enabled = True
                             AlertRaised = 1
                             Exit Sub
@@ -133,7 +133,7 @@ Partial Public Class Form1
                     End If
                 Next
             Else
-                添加("目录更名", ByVale.OldFullPath & "更名为:" & ByVale.FullPath.ToString, 服务器)
+                添加("目录更名", e.OldFullPath & "更名为:" & e.FullPath, note)
                 Timer1.Enabled = True
                 AlertRaised = 1
             End If
@@ -146,25 +146,25 @@ Partial Public Class Form1
     ''' Handles a created file with the same scan and filtering as a rename. The differences are a
     ''' shorter poll interval and two extra path exclusions.
     ''' </summary>
-    Public Sub 新建文件(ByVal source As Object, ByVal ByVale As System.IO.FileSystemEventArgs)
+    Public Sub 新建文件(ByVal source As Object, ByVal e As System.IO.FileSystemEventArgs)
         Try
-            Dim 了解 As Integer = 0
-            Dim cj As String = ByVale.FullPath.ToString
-            Dim 服务器 As String = ""
+            Dim excluded As Integer = 0
+            Dim fullPath As String = e.FullPath
+            Dim note As String = ""
             Try
-                Dim 打火机, 开源 As String
-                开源 = Path.GetExtension(cj)
-                打火机 = ""
+                Dim scriptType, extension As String
+                extension = Path.GetExtension(fullPath)
+                scriptType = ""
                 For a As Integer = 0 To 木马监控后缀.Split("|").Length - 1
-                    If 开源.LastIndexOf(木马监控后缀.Split("|")(a).ToString, StringComparison.OrdinalIgnoreCase) >= 0 And 木马监控后缀.Split("|")(a).ToString <> "" Then
-                        打火机 = "文件"
+                    If extension.LastIndexOf(木马监控后缀.Split("|")(a), StringComparison.OrdinalIgnoreCase) >= 0 And 木马监控后缀.Split("|")(a) <> "" Then
+                        scriptType = "文件"
                         Exit For
                     End If
                 Next
-                If 打火机 = "文件" Then
+                If scriptType = "文件" Then
                     Dim trycount As Integer = 0
                     ' Polls every 1 second here, so the wait is capped at about one minute.
-                    Do While FileTools.FileHelper.IsFileInUse(cj)
+                    Do While FileTools.FileHelper.IsFileInUse(fullPath)
 
                         Thread.Sleep(1000)
                         trycount += 1
@@ -175,31 +175,31 @@ Partial Public Class Form1
 
                     Dim encode As System.Text.Encoding
 
-                    encode = FileTools.FileHelper.GetFileEncoding(cj)
+                    encode = FileTools.FileHelper.GetFileEncoding(fullPath)
                     If encode Is Nothing Then
                         encode = System.Text.Encoding.Default
                     End If
-                    txt = FileIO.FileSystem.ReadAllText(cj, encode)
+                    txt = FileIO.FileSystem.ReadAllText(fullPath, encode)
 
-                    If FileTools.FileHelper.MatchSignature(txt, 特征码).ToString <> "" Then
+                    If FileTools.FileHelper.MatchSignature(txt, 特征码) <> "" Then
                         Me.NotifyIcon1.BalloonTipIcon = ToolTipIcon.Error
                         Me.NotifyIcon1.BalloonTipTitle = "剑儿木马监控 警告！"
-                        Me.NotifyIcon1.BalloonTipText = "发现木马后门文件！" & cj
+                        Me.NotifyIcon1.BalloonTipText = "发现木马后门文件！" & fullPath
                         Me.NotifyIcon1.ShowBalloonTip(1000)
-                        服务器 = "木马大盾发现木马文件改变已经系统文件保护还原功能"
-                        添加("木马文件", cj, 服务器)
+                        note = "木马大盾发现木马文件改变已经系统文件保护还原功能"
+                        添加("木马文件", fullPath, note)
                         Timer1.Enabled = True
                         AlertRaised = 1
                         If CheckBox改名保护.Checked = True Then
                             Try
-                                System.IO.File.Move(cj, cj & "_" & Now.Year.ToString & Now.Hour.ToString & Now.Minute.ToString & Now.Second.ToString & Now.Millisecond.ToString & ".剑儿木马")
-                                cj = cj & "_" & Now.Year.ToString & Now.Hour.ToString & Now.Minute.ToString & Now.Second.ToString & Now.Millisecond.ToString & "_.剑儿木马"
+                                System.IO.File.Move(fullPath, fullPath & "_" & Now.Year.ToString & Now.Hour.ToString & Now.Minute.ToString & Now.Second.ToString & Now.Millisecond.ToString & ".剑儿木马")
+                                fullPath = fullPath & "_" & Now.Year.ToString & Now.Hour.ToString & Now.Minute.ToString & Now.Second.ToString & Now.Millisecond.ToString & "_.剑儿木马"
                             Catch ex As Exception
                                 ' A refused move (the file is held or protected) is noted, and the mail still goes.
-                                添加("木马文件", cj, ex.Message)
+                                添加("木马文件", fullPath, ex.Message)
                             End Try
                         End If
-                        If CheckBox木马特征.Checked = True And 收件人.ToString <> "" And Timer木马特征.Enabled = False Then
+                        If CheckBox木马特征.Checked = True And 收件人 <> "" And Timer木马特征.Enabled = False Then
                             Dim thread1 As New Thread(New ThreadStart(AddressOf 发送邮件))
                             thread1.Start()
                             Timer木马特征.Enabled = True
@@ -214,28 +214,28 @@ Partial Public Class Form1
             Dim 过虑名称() = 过虑列表.Split("|")
             Dim 过虑目录() = 过虑列表no.Split("|")
 
-            If 过虑列表no.ToString <> "" Then
+            If 过虑列表no <> "" Then
 
                 For b As Integer = 0 To 过虑目录.Length - 1
-                    If ByVale.FullPath.ToString.LastIndexOf(过虑目录(b).ToString) > 0 And 过虑目录(b).ToString <> "" Then
-                        了解 = 1
+                    If e.FullPath.LastIndexOf(过虑目录(b)) > 0 And 过虑目录(b) <> "" Then
+                        excluded = 1
                         Exit Sub
                     End If
                 Next
             End If
-            If 了解 = 1 Then
+            If excluded = 1 Then
                 Exit Sub
             End If
-            If 过虑列表.ToString <> "" And 了解 = 0 Then
+            If 过虑列表 <> "" And excluded = 0 Then
                 For I As Integer = 0 To 过虑名称.Length - 1
-                    If 过虑名称(I).ToString <> "" Then
-                        If ByVale.FullPath.ToString.LastIndexOf(过虑名称(I).ToString) > 0 Then
+                    If 过虑名称(I) <> "" Then
+                        If e.FullPath.LastIndexOf(过虑名称(I)) > 0 Then
                             ' Even when a path is on the include list, paths under "Temporary
                             ' Internet Files" or "Program Files" are not logged. This applies only
                             ' in the include-list branch.
-                            If ByVale.FullPath.ToString.LastIndexOf("Temporary Internet Files") > 0 Or ByVale.FullPath.ToString.LastIndexOf("Program Files") > 0 Then
+                            If e.FullPath.LastIndexOf("Temporary Internet Files") > 0 Or e.FullPath.LastIndexOf("Program Files") > 0 Then
                             Else
-                                添加("文件创建", ByVale.FullPath.ToString, 服务器)
+                                添加("文件创建", e.FullPath, note)
                                 Timer1.Enabled = True
                                 AlertRaised = 1
                                 Exit Sub
@@ -245,7 +245,7 @@ Partial Public Class Form1
                     End If
                 Next
             Else
-                添加("文件创建", ByVale.FullPath.ToString, 服务器)
+                添加("文件创建", e.FullPath, note)
                 Timer1.Enabled = True
                 AlertRaised = 1
             End If
@@ -258,8 +258,8 @@ Partial Public Class Form1
     ''' Handles a changed file. It is skipped while AlertRaised is set, which suppresses the extra
     ''' Changed events that follow a logged change.
     ''' </summary>
-    Public Sub 修改文件(ByVal source As Object, ByVal ByVale As System.IO.FileSystemEventArgs)
-        Dim bj As String = ByVale.FullPath.ToString
+    Public Sub 修改文件(ByVal source As Object, ByVal e As System.IO.FileSystemEventArgs)
+        Dim fullPath As String = e.FullPath
         Try
             ' ChangeCount cycles 1, then 2 reset to 0. For example, if an alert leaves ChangeCount
             ' at 0, the next event (count 1) is skipped, and the one after (count 2) clears
@@ -269,24 +269,24 @@ Partial Public Class Form1
                 ChangeCount = 0
                 AlertRaised = 0
             End If
-            Dim 了解 As Integer = 0
+            Dim excluded As Integer = 0
             ' AlertRaised is also set by the create and rename handlers, so a change that comes
             ' right after either of them may be skipped.
             If AlertRaised = 0 Then
-                Dim 服务器 As String = ""
+                Dim note As String = ""
                 Try
-                    Dim 打火机, 开源 As String
-                    开源 = Path.GetExtension(bj)
-                    打火机 = ""
+                    Dim scriptType, extension As String
+                    extension = Path.GetExtension(fullPath)
+                    scriptType = ""
                     For a As Integer = 0 To 木马监控后缀.Split("|").Length - 1
-                        If 开源.LastIndexOf(木马监控后缀.Split("|")(a).ToString, StringComparison.OrdinalIgnoreCase) >= 0 And 木马监控后缀.Split("|")(a).ToString <> "" Then
-                            打火机 = "文件"
+                        If extension.LastIndexOf(木马监控后缀.Split("|")(a), StringComparison.OrdinalIgnoreCase) >= 0 And 木马监控后缀.Split("|")(a) <> "" Then
+                            scriptType = "文件"
                             Exit For
                         End If
                     Next
-                    If 打火机 = "文件" Then
+                    If scriptType = "文件" Then
                         Dim trycount As Integer = 0
-                        Do While FileTools.FileHelper.IsFileInUse(bj)
+                        Do While FileTools.FileHelper.IsFileInUse(fullPath)
                             Thread.Sleep(2000)
                             trycount += 1
                             If trycount > 60 Then
@@ -297,31 +297,31 @@ Partial Public Class Form1
                         Dim txt As String = ""
                         Dim encode As System.Text.Encoding
 
-                        encode = FileTools.FileHelper.GetFileEncoding(bj)
+                        encode = FileTools.FileHelper.GetFileEncoding(fullPath)
                         If encode Is Nothing Then
                             encode = System.Text.Encoding.Default
                         End If
-                        txt = FileIO.FileSystem.ReadAllText(bj, encode)
+                        txt = FileIO.FileSystem.ReadAllText(fullPath, encode)
 
-                        If FileTools.FileHelper.MatchSignature(txt, 特征码).ToString <> "" Then
+                        If FileTools.FileHelper.MatchSignature(txt, 特征码) <> "" Then
                             Me.NotifyIcon1.BalloonTipIcon = ToolTipIcon.Error
                             Me.NotifyIcon1.BalloonTipTitle = "剑儿木马监控 警告！"
-                            Me.NotifyIcon1.BalloonTipText = "发现木马后门文件！" & bj
+                            Me.NotifyIcon1.BalloonTipText = "发现木马后门文件！" & fullPath
                             Me.NotifyIcon1.ShowBalloonTip(2000)
-                            服务器 = "木马大盾发现木马文件改变已经系统文件保护还原功能"
-                            添加("木马文件", bj, 服务器)
+                            note = "木马大盾发现木马文件改变已经系统文件保护还原功能"
+                            添加("木马文件", fullPath, note)
                             Timer1.Enabled = True
                             AlertRaised = 1
                             If CheckBox改名保护.Checked = True Then
                                 Try
-                                    System.IO.File.Move(bj, bj & "_" & Now.Year.ToString & Now.Hour.ToString & Now.Minute.ToString & Now.Second.ToString & Now.Millisecond.ToString & ".剑儿木马")
-                                    bj = bj & "_" & Now.Year.ToString & Now.Hour.ToString & Now.Minute.ToString & Now.Second.ToString & Now.Millisecond.ToString & "_.剑儿木马"
+                                    System.IO.File.Move(fullPath, fullPath & "_" & Now.Year.ToString & Now.Hour.ToString & Now.Minute.ToString & Now.Second.ToString & Now.Millisecond.ToString & ".剑儿木马")
+                                    fullPath = fullPath & "_" & Now.Year.ToString & Now.Hour.ToString & Now.Minute.ToString & Now.Second.ToString & Now.Millisecond.ToString & "_.剑儿木马"
                                 Catch ex As Exception
                                     ' A refused move (the file is held or protected) is noted, and the mail still goes.
-                                    添加("木马文件", bj, ex.Message)
+                                    添加("木马文件", fullPath, ex.Message)
                                 End Try
                             End If
-                            If CheckBox木马特征.Checked = True And 收件人.ToString <> "" And Timer木马特征.Enabled = False Then
+                            If CheckBox木马特征.Checked = True And 收件人 <> "" And Timer木马特征.Enabled = False Then
                                 Dim thread1 As New Thread(New ThreadStart(AddressOf 发送邮件))
                                 thread1.Start()
                                 Timer木马特征.Enabled = True
@@ -335,25 +335,25 @@ Partial Public Class Form1
                 Dim 过虑名称() = 过虑列表.Split("|")
                 Dim 过虑目录() = 过虑列表no.Split("|")
 
-                If 过虑列表no.ToString <> "" Then
+                If 过虑列表no <> "" Then
 
                     For b As Integer = 0 To 过虑目录.Length - 1
-                        If ByVale.FullPath.ToString.LastIndexOf(过虑目录(b).ToString) > 0 And 过虑目录(b).ToString <> "" Then
-                            了解 = 1
+                        If e.FullPath.LastIndexOf(过虑目录(b)) > 0 And 过虑目录(b) <> "" Then
+                            excluded = 1
                             Exit Sub
                         End If
                     Next
                 End If
-                If 了解 = 1 Then
+                If excluded = 1 Then
                     Exit Sub
                 End If
                 ' In this handler, an empty include list means every change that was not excluded
                 ' is logged.
-                If 过虑列表.ToString <> "" Then
+                If 过虑列表 <> "" Then
                     For I As Integer = 0 To 过虑名称.Length - 1
-                        If 过虑名称(I).ToString <> "" Then
-                            If ByVale.FullPath.ToString.LastIndexOf(过虑名称(I).ToString) > 0 Then
-                                添加("文件修改", bj, 服务器)
+                        If 过虑名称(I) <> "" Then
+                            If e.FullPath.LastIndexOf(过虑名称(I)) > 0 Then
+                                添加("文件修改", fullPath, note)
                                 Timer1.Enabled = True
                                 AlertRaised = 1
                                 Exit Sub
@@ -361,7 +361,7 @@ Partial Public Class Form1
                         End If
                     Next
                 Else
-                    添加("文件修改", bj, 服务器)
+                    添加("文件修改", fullPath, note)
                     Timer1.Enabled = True
                     AlertRaised = 1
                 End If

@@ -10,7 +10,7 @@ Partial Public Class Form1
     ''' Creates what the fields need and reads the settings file kept beside the program.
     ''' </summary>
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        MonitoredPaths = New ArrayList
+        Watchers = New ArrayList
         ConfigFilePath = Path.Combine(Application.StartupPath, "config.ini")
         LogFilePath = Path.Combine(Application.StartupPath, "log")
         MailBody = ""
@@ -24,7 +24,7 @@ Partial Public Class Form1
 
     Friend Function 读配置(ByVal key As String, ByVal def As String) As String
         Dim buf As String = Space(4096)
-        Dim n As Integer = GetPrivateProfileStringA("Settings", key, def, buf, buf.Length, ConfigFilePath)
+        GetPrivateProfileStringA("Settings", key, def, buf, buf.Length, ConfigFilePath)
         Return buf.Split(Chr(0))(0).Trim()
     End Function
 
@@ -84,9 +84,9 @@ Partial Public Class Form1
     ''' <summary>
     ''' Handles a deleted file with the same exclude and include lists as the other events.
     ''' </summary>
-    Public Sub 删除文件(ByVal source As Object, ByVal ByVale As System.IO.FileSystemEventArgs)
+    Public Sub 删除文件(ByVal source As Object, ByVal e As System.IO.FileSystemEventArgs)
         Try
-            Dim fullPath As String = ByVale.FullPath.ToString
+            Dim fullPath As String = e.FullPath
             For Each 过虑目录 As String In 过虑列表no.Split("|")
                 If 过虑目录 <> "" AndAlso fullPath.LastIndexOf(过虑目录) > 0 Then Exit Sub
             Next

@@ -70,7 +70,7 @@ Partial Public Class Form1
                 For intLoop = 0 To LogListView.Items.Count - 1
                     ' A row is saved only when columns 1 to 3 all hold text. Rows with any blank
                     ' column are left out of the file.
-                    If LogListView.Items.Item(intLoop).SubItems(1).Text.ToString <> "" And LogListView.Items.Item(intLoop).SubItems(2).Text.ToString <> "" And LogListView.Items.Item(intLoop).SubItems(3).Text.ToString <> "" Then
+                    If LogListView.Items.Item(intLoop).SubItems(1).Text <> "" And LogListView.Items.Item(intLoop).SubItems(2).Text <> "" And LogListView.Items.Item(intLoop).SubItems(3).Text <> "" Then
                         sw.WriteLine(String.Format(Lookup.StringTable.ch(8804), LogListView.Items.Item(intLoop).Text & Lookup.StringTable.ch(8838), LogListView.Items.Item(intLoop).SubItems(1).Text & Lookup.StringTable.ch(8844), LogListView.Items.Item(intLoop).SubItems(2).Text & Lookup.StringTable.ch(8850), LogListView.Items.Item(intLoop).SubItems(3).Text))
                     End If
                 Next
@@ -88,7 +88,7 @@ Partial Public Class Form1
                 sw = file1.CreateText
                 sw.WriteLine(txtcopy)
                 For intLoop = 0 To LogListView.Items.Count - 1
-                    If LogListView.Items.Item(intLoop).SubItems(1).Text.ToString <> "" And LogListView.Items.Item(intLoop).SubItems(2).Text.ToString <> "" And LogListView.Items.Item(intLoop).SubItems(3).Text.ToString <> "" Then
+                    If LogListView.Items.Item(intLoop).SubItems(1).Text <> "" And LogListView.Items.Item(intLoop).SubItems(2).Text <> "" And LogListView.Items.Item(intLoop).SubItems(3).Text <> "" Then
                         sw.WriteLine(String.Format(Lookup.StringTable.ch(8856), LogListView.Items.Item(intLoop).Text & Lookup.StringTable.ch(8890), LogListView.Items.Item(intLoop).SubItems(1).Text & Lookup.StringTable.ch(8896), LogListView.Items.Item(intLoop).SubItems(2).Text & Lookup.StringTable.ch(8902), LogListView.Items.Item(intLoop).SubItems(3).Text))
                     End If
                 Next
@@ -130,7 +130,7 @@ Partial Public Class Form1
             开始监控ToolStripMenuItem.Enabled = True
             停止监控ToolStripMenuItem.Enabled = False
             Button停止监控.Enabled = False
-            AppVersion = Lookup.StringTable.ch(8908)
+            MonitorStatus = Lookup.StringTable.ch(8908)
             停止监控()
         Catch ex As Exception
 
@@ -171,7 +171,7 @@ Partial Public Class Form1
                 Button开始监控.Enabled = False
                 停止监控ToolStripMenuItem.Enabled = True
                 开始监控ToolStripMenuItem.Enabled = False
-                AppVersion = Lookup.StringTable.ch(8952)
+                MonitorStatus = Lookup.StringTable.ch(8952)
                 For j As Integer = 0 To ListBox监控目录.Items.Count - 1
                     If ListBox监控目录.Items(j).ToString <> "" Then
                         ' A missing folder is reported and skipped, and the remaining folders are
@@ -179,7 +179,7 @@ Partial Public Class Form1
                         If Not Directory.Exists(ListBox监控目录.Items(j).ToString) Then
                             MessageBox.Show(Lookup.StringTable.ch(8964), Lookup.StringTable.ch(8988), MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
                         Else
-                            MonitorDirectory = MonitorDirectory + ListBox监控目录.Items(j).ToString & Lookup.StringTable.ch(9000)
+                            MonitorDirectories = MonitorDirectories + ListBox监控目录.Items(j).ToString & Lookup.StringTable.ch(9000)
                             监控(ListBox监控目录.Items(j).ToString)
                         End If
 
@@ -194,17 +194,17 @@ Partial Public Class Form1
     Public Sub 停止监控()
         Try
 
-            ' This loop relies on ProcessedCount matching the number of watchers in
-            ' MonitoredPaths. 监控 adds to both together, and both are reset together below.
-            For i As Integer = 0 To ProcessedCount - 1
-                Dim d As Object = MonitoredPaths.Item(i)
+            ' This loop relies on WatcherCount matching the number of items in
+            ' Watchers. 监控 adds to both together, and both are reset together below.
+            For i As Integer = 0 To WatcherCount - 1
+                Dim d As Object = Watchers.Item(i)
                 CallByName(d, Lookup.StringTable.ch(9006), CallType.Method)
 
             Next i
 
             ToolStripStatusLabel监控状态.Text = Lookup.StringTable.ch(9024) & ListBox监控目录.Items.Count & Lookup.StringTable.ch(9056)
-            ProcessedCount = 0
-            MonitoredPaths.Clear()
+            WatcherCount = 0
+            Watchers.Clear()
             雷达效果1.Visible = False
             雷达效果.Visible = False
 
@@ -220,9 +220,9 @@ Partial Public Class Form1
             Dim fsw As New FileSystemWatcher()    '实例化FileSystemWatcher对象
             fsw.Path = path
             fsw.SynchronizingObject = Me   ' the handlers touch the form, so they run on its thread
-            MonitoredPaths.Add(fsw)
-            ProcessedCount = ProcessedCount + 1
-            ToolStripStatusLabel监控状态.Text = Lookup.StringTable.ch(9064) & ProcessedCount & Lookup.StringTable.ch(9094)
+            Watchers.Add(fsw)
+            WatcherCount = WatcherCount + 1
+            ToolStripStatusLabel监控状态.Text = Lookup.StringTable.ch(9064) & WatcherCount & Lookup.StringTable.ch(9094)
 
             If Me.CheckBox包含子目录.Checked Then
                 fsw.IncludeSubdirectories = True

@@ -9,7 +9,7 @@ Partial Public Class Form1
     Public 过虑列表no As String
     Dim AlertRaised As Integer
     Dim LogFilePath As String
-    Dim MonitorDirectory As String
+    Dim MonitorDirectories As String
 
     Public 新建 As Boolean
     Public 编辑 As Boolean
@@ -20,11 +20,11 @@ Partial Public Class Form1
     Dim IsMonitoring As Boolean
     Dim LastFileName As String
     ''' <summary>
-    ''' ArrayList stores Object, so items need a cast back to String when read. It is not
+    ''' The FileSystemWatcher of each watched folder. ArrayList is not
     ''' synchronized, so access from more than one thread needs a lock.
     ''' </summary>
-    Dim MonitoredPaths As ArrayList
-    Dim ProcessedCount As Integer
+    Dim Watchers As ArrayList
+    Dim WatcherCount As Integer
 
     Public smtpurl As String
     ''' <summary>
@@ -42,7 +42,7 @@ Partial Public Class Form1
     Public 邮件分 As String
     Public 邮件方式 As String
 
-    Dim AppVersion As String
+    Dim MonitorStatus As String
 
     Public 注册 As String
 
