@@ -20,7 +20,7 @@ Namespace My
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)> _
     Private Shared Sub SaveMySettingsOnExit(ByVal sender As System.Object, ByVal e As Global.System.EventArgs)
         If My.Application.SaveMySettingsOnExit Then
-            Global.SettingsAccess.SettingsAccessor.Settings.Save()
+            My.Settings.Save()
         End If
     End Sub
 #End If
@@ -45,11 +45,11 @@ Namespace My
     End Class
 End Namespace
 
-Namespace SettingsAccess
+Namespace My
     
     <Global.Microsoft.VisualBasic.HideModuleNameAttribute(),  _
      Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-    Friend Module SettingsAccessor
+    Friend Module MySettingsProperty
         
         '''<summary>
         '''  可用于对 My.Settings 的强类型访问的帮助程序

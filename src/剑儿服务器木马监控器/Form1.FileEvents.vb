@@ -10,7 +10,7 @@ Imports System.Data.OleDb
 Imports System.Data.SqlClient
 Imports System.Threading
 Imports System.Runtime.InteropServices
-Imports IrisSkin2 '导入核心dll
+Imports Sunisoft.IrisSkin '导入核心dll
 
 Namespace 剑儿服务器木马监控器
 Partial Public Class Form1

@@ -3,7 +3,7 @@ Option Explicit On
 
 Imports System
 
-Namespace Resources
+Namespace My.Resources
     
     '''<summary>
     '''  一个强类型的资源类，用于查找本地化的字符串等。
@@ -11,7 +11,7 @@ Namespace Resources
     <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Resources.Tools.StronglyTypedResourceBuilder", "2.0.0.0"),  _
      Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
      Global.Microsoft.VisualBasic.HideModuleNameAttribute()>  _
-    Friend Module EmbeddedResources
+    Friend Module Resources
         
         Private resourceMan As Global.System.Resources.ResourceManager
         
@@ -21,10 +21,10 @@ Namespace Resources
         '''  返回此类使用的缓存 ResourceManager 实例。
         '''</summary>
         <Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)>  _
-        Friend ReadOnly Property Manager() As Global.System.Resources.ResourceManager
+        Friend ReadOnly Property ResourceManager() As Global.System.Resources.ResourceManager
             Get
                 If Object.ReferenceEquals(resourceMan, Nothing) Then
-                    Dim temp As Global.System.Resources.ResourceManager = New Global.System.Resources.ResourceManager(Lookup.StringTable.ch(32406), GetType(EmbeddedResources).Assembly)
+                    Dim temp As Global.System.Resources.ResourceManager = New Global.System.Resources.ResourceManager(Lookup.StringTable.ch(32406), GetType(Resources).Assembly)
                     resourceMan = temp
                 End If
                 Return resourceMan
@@ -50,7 +50,7 @@ Namespace Resources
         '''</summary>
         Friend ReadOnly Property ResourceBytes1() As Byte()
             Get
-                Dim obj As Object = Manager.GetObject(Lookup.StringTable.ch(32450), resourceCulture)
+                Dim obj As Object = ResourceManager.GetObject(Lookup.StringTable.ch(32450), resourceCulture)
                 Return CType(obj,Byte())
             End Get
         End Property
@@ -60,7 +60,7 @@ Namespace Resources
         '''</summary>
         Friend ReadOnly Property ResourceBytes2() As Byte()
             Get
-                Dim obj As Object = Manager.GetObject(Lookup.StringTable.ch(32458), resourceCulture)
+                Dim obj As Object = ResourceManager.GetObject(Lookup.StringTable.ch(32458), resourceCulture)
                 Return CType(obj,Byte())
             End Get
         End Property
@@ -70,7 +70,7 @@ Namespace Resources
         '''</summary>
         Friend ReadOnly Property ResourceBytes3() As Byte()
             Get
-                Dim obj As Object = Manager.GetObject(Lookup.StringTable.ch(32468), resourceCulture)
+                Dim obj As Object = ResourceManager.GetObject(Lookup.StringTable.ch(32468), resourceCulture)
                 Return CType(obj,Byte())
             End Get
         End Property
@@ -80,7 +80,7 @@ Namespace Resources
         '''</summary>
         Friend ReadOnly Property ResourceBytes4() As Byte()
             Get
-                Dim obj As Object = Manager.GetObject(Lookup.StringTable.ch(32476), resourceCulture)
+                Dim obj As Object = ResourceManager.GetObject(Lookup.StringTable.ch(32476), resourceCulture)
                 Return CType(obj,Byte())
             End Get
         End Property
@@ -90,7 +90,7 @@ Namespace Resources
         '''</summary>
         Friend ReadOnly Property ResourceBytes5() As Byte()
             Get
-                Dim obj As Object = Manager.GetObject(Lookup.StringTable.ch(32484), resourceCulture)
+                Dim obj As Object = ResourceManager.GetObject(Lookup.StringTable.ch(32484), resourceCulture)
                 Return CType(obj,Byte())
             End Get
         End Property
@@ -100,7 +100,7 @@ Namespace Resources
         '''</summary>
         Friend ReadOnly Property ResourceBytes6() As Byte()
             Get
-                Dim obj As Object = Manager.GetObject(Lookup.StringTable.ch(32492), resourceCulture)
+                Dim obj As Object = ResourceManager.GetObject(Lookup.StringTable.ch(32492), resourceCulture)
                 Return CType(obj,Byte())
             End Get
         End Property
@@ -110,7 +110,7 @@ Namespace Resources
         '''</summary>
         Friend ReadOnly Property ResourceBytes7() As Byte()
             Get
-                Dim obj As Object = Manager.GetObject(Lookup.StringTable.ch(32500), resourceCulture)
+                Dim obj As Object = ResourceManager.GetObject(Lookup.StringTable.ch(32500), resourceCulture)
                 Return CType(obj,Byte())
             End Get
         End Property
@@ -120,7 +120,7 @@ Namespace Resources
         '''</summary>
         Friend ReadOnly Property ResourceBytes8() As Byte()
             Get
-                Dim obj As Object = Manager.GetObject(Lookup.StringTable.ch(32508), resourceCulture)
+                Dim obj As Object = ResourceManager.GetObject(Lookup.StringTable.ch(32508), resourceCulture)
                 Return CType(obj,Byte())
             End Get
         End Property
@@ -130,7 +130,7 @@ Namespace Resources
         '''</summary>
         Friend ReadOnly Property ResourceBytes9() As Byte()
             Get
-                Dim obj As Object = Manager.GetObject(Lookup.StringTable.ch(32516), resourceCulture)
+                Dim obj As Object = ResourceManager.GetObject(Lookup.StringTable.ch(32516), resourceCulture)
                 Return CType(obj,Byte())
             End Get
         End Property
@@ -140,7 +140,7 @@ Namespace Resources
         '''</summary>
         Friend ReadOnly Property ResourceBytes10() As Byte()
             Get
-                Dim obj As Object = Manager.GetObject(Lookup.StringTable.ch(32524), resourceCulture)
+                Dim obj As Object = ResourceManager.GetObject(Lookup.StringTable.ch(32524), resourceCulture)
                 Return CType(obj,Byte())
             End Get
         End Property
@@ -150,7 +150,7 @@ Namespace Resources
         '''</summary>
         Friend ReadOnly Property ResourceBytes11() As Byte()
             Get
-                Dim obj As Object = Manager.GetObject(Lookup.StringTable.ch(32532), resourceCulture)
+                Dim obj As Object = ResourceManager.GetObject(Lookup.StringTable.ch(32532), resourceCulture)
                 Return CType(obj,Byte())
             End Get
         End Property
@@ -160,7 +160,7 @@ Namespace Resources
         '''</summary>
         Friend ReadOnly Property ResourceBytes12() As Byte()
             Get
-                Dim obj As Object = Manager.GetObject(Lookup.StringTable.ch(32546), resourceCulture)
+                Dim obj As Object = ResourceManager.GetObject(Lookup.StringTable.ch(32546), resourceCulture)
                 Return CType(obj,Byte())
             End Get
         End Property
