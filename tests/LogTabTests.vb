@@ -1,7 +1,7 @@
 Imports System.Drawing
 Imports 剑儿服务器木马监控器
 
-' The log tab (J16-J18) on log files the program writes itself (the save timer's Tick).
+' The log tab on log files the program writes itself (the save timer's Tick).
 <Collection("Program")>
 Public Class LogTabTests
     Implements IDisposable
@@ -27,7 +27,7 @@ Public Class LogTabTests
     End Sub
 
     Private Function LogFile(ByVal name As String) As String
-        Return Path.Combine(CStr(Field("LogFilePath")), name)
+        Return Path.Combine(CStr(Field("LogDirectory")), name)
     End Function
 
     ' Chooses a log as the user does: selects it and clicks; waits until it is loaded.

@@ -1,7 +1,7 @@
 Imports Microsoft.Win32
 Imports 剑儿服务器木马监控器
 
-' The server tools tab (J21-J25). Each test starts with an empty record of the stand-ins' calls.
+' The server tools tab. Each test starts with an empty record of the stand-ins' calls.
 <Collection("Program")>
 Public Class ServerToolsTests
     Public Sub New()

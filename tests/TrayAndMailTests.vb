@@ -5,7 +5,7 @@ Imports System.Threading.Tasks
 Imports Microsoft.Win32
 Imports 剑儿服务器木马监控器
 
-' The tray, the folder and row menus, the check boxes, the mail settings and the kept log (J2-J15).
+' The tray, the folder and row menus, the check boxes, the mail settings and the kept log.
 <Collection("Program")>
 Public Class TrayAndMailTests
     Public Sub New()
@@ -18,7 +18,7 @@ Public Class TrayAndMailTests
 
     ' The day's log file, which the save timer writes.
     Private Shared Function DayLog() As String
-        Return Path.Combine(CStr(Field("LogFilePath")), Now.ToString("yyyy-MM-dd") & ".log")
+        Return Path.Combine(CStr(Field("LogDirectory")), Now.ToString("yyyy-MM-dd") & ".log")
     End Function
 
     <Fact>
@@ -181,7 +181,7 @@ Public Class TrayAndMailTests
         Dim smtp As New TcpListener(IPAddress.Loopback, 0)
         smtp.Start()
         Dim mail As Task(Of String) = Task.Run(Function() MonitorTests.ServeOneMail(smtp))
-        Dim lastSent As Reflection.FieldInfo = GetType(Form1).GetField("LastCheckedTime", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        Dim lastSent As Reflection.FieldInfo = GetType(Form1).GetField("LastMailTime", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
         Try
             UI(Sub()
                    f.smtpurl = "127.0.0.1"

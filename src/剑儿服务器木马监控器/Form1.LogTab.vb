@@ -13,7 +13,7 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' Lists the log files, newest first, once the form is shown (after Form1_Load has set
-    ''' LogFilePath) and whenever the log tab is shown. LogListView2, which carries the log menu,
+    ''' LogDirectory) and whenever the log tab is shown. LogListView2, which carries the log menu,
     ''' stays hidden, so the list carries it.
     ''' </summary>
     Private Sub ListBox日志列表_填充(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown, TabControl1.SelectedIndexChanged
@@ -21,8 +21,8 @@ Partial Public Class Form1
         ListBox日志列表.ContextMenuStrip = ContextMenuStrip日志
         Dim chosen As Object = ListBox日志列表.SelectedItem
         ListBox日志列表.Items.Clear()
-        If Directory.Exists(LogFilePath) Then
-            ListBox日志列表.Items.AddRange(Directory.GetFiles(LogFilePath, "*.log").Select(Function(f) Path.GetFileName(f)).OrderByDescending(Function(f) f).ToArray())
+        If Directory.Exists(LogDirectory) Then
+            ListBox日志列表.Items.AddRange(Directory.GetFiles(LogDirectory, "*.log").Select(Function(f) Path.GetFileName(f)).OrderByDescending(Function(f) f).ToArray())
         End If
         ListBox日志列表.SelectedItem = chosen
     End Sub
@@ -30,7 +30,7 @@ Partial Public Class Form1
     ' The chosen log file's path, or Nothing when none is chosen.
     Private Function 日志文件() As String
         If ListBox日志列表.SelectedIndex < 0 Then Return Nothing
-        Return Path.Combine(LogFilePath, ListBox日志列表.SelectedItem.ToString())
+        Return Path.Combine(LogDirectory, ListBox日志列表.SelectedItem.ToString())
     End Function
 
     Private Sub ListBox日志列表_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox日志列表.Click

@@ -12,9 +12,9 @@ Partial Public Class Form1
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Watchers = New ArrayList
         ConfigFilePath = Path.Combine(Application.StartupPath, "config.ini")
-        LogFilePath = Path.Combine(Application.StartupPath, "log")
+        LogDirectory = Path.Combine(Application.StartupPath, "log")
         MailBody = ""
-        LastCheckedTime = Now.Ticks.ToString()
+        LastMailTime = Now.Ticks.ToString()
         读取设置()
         Using run As RegistryKey = 开机运行项()
             CheckBox开机运行.Checked = run.GetValue(Application.ProductName) IsNot Nothing
@@ -169,8 +169,8 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Timer每隔5分钟保全日志_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer每隔5分钟保全日志.Tick
         Try
-            Directory.CreateDirectory(LogFilePath)
-            Dim file As String = Path.Combine(LogFilePath, Now.ToString("yyyy-MM-dd") & ".log")
+            Directory.CreateDirectory(LogDirectory)
+            Dim file As String = Path.Combine(LogDirectory, Now.ToString("yyyy-MM-dd") & ".log")
             Using sw As New StreamWriter(file, True, System.Text.Encoding.UTF8)
                 For Each item As ListViewItem In LogListView.Items
                     If item.Tag Is Nothing Then
@@ -270,11 +270,11 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Timer发送邮件_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer发送邮件.Tick
         If 邮件状态 <> "1" OrElse 收件人 = "" OrElse MailBody = "" Then Exit Sub
-        Dim last As New Date(CLng(LastCheckedTime))
+        Dim last As New Date(CLng(LastMailTime))
         Dim due As Date = last.AddMinutes(Val(邮件每隔))
         If 邮件方式 = "1" Then due = Today.AddHours(Val(邮件时)).AddMinutes(Val(邮件分))
         If Now >= due AndAlso last < due Then
-            LastCheckedTime = Now.Ticks.ToString()
+            LastMailTime = Now.Ticks.ToString()
             Dim thread1 As New Thread(New ThreadStart(AddressOf 发送邮件))
             thread1.Start()
         End If

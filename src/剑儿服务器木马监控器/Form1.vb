@@ -8,7 +8,7 @@ Partial Public Class Form1
     Public 过虑列表 As String
     Public 过虑列表no As String
     Dim AlertRaised As Integer
-    Dim LogFilePath As String
+    Dim LogDirectory As String
     Dim MonitorDirectories As String
 
     Public 新建 As Boolean
@@ -54,7 +54,7 @@ Partial Public Class Form1
 
     Public 木马监控后缀 As String
     Public 密key As String
-    Dim LastCheckedTime As String
+    Dim LastMailTime As String
     Dim MailSendCount As Integer
     Dim MailBody As String
     Dim 通行证 As String
