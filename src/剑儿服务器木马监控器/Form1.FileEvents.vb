@@ -76,13 +76,7 @@ Partial Public Class Form1
                         ' The renamed file gets a new extension so the server no longer runs it as
                         ' a script.
                         If CheckBox改名保护.Checked = True Then
-                            Try
-                                System.IO.File.Move(fullPath, fullPath & "_" & Now.Year.ToString & Now.Hour.ToString & Now.Minute.ToString & Now.Second.ToString & Now.Millisecond.ToString & ".剑儿木马")
-                                fullPath = fullPath & "_" & Now.Year.ToString & Now.Hour.ToString & Now.Minute.ToString & Now.Second.ToString & Now.Millisecond.ToString & "_.剑儿木马"
-                            Catch ex As Exception
-                                ' A refused move (the file is held or protected) is noted, and the mail still goes.
-                                添加("木马文件", fullPath, ex.Message)
-                            End Try
+                            改名保护(fullPath)
                         End If
                         ' The mail is sent on its own thread so the watcher is not held up.
                         ' Enabling Timer木马特征 blocks further mails until that timer is turned off
@@ -191,13 +185,7 @@ Partial Public Class Form1
                         Timer1.Enabled = True
                         AlertRaised = 1
                         If CheckBox改名保护.Checked = True Then
-                            Try
-                                System.IO.File.Move(fullPath, fullPath & "_" & Now.Year.ToString & Now.Hour.ToString & Now.Minute.ToString & Now.Second.ToString & Now.Millisecond.ToString & ".剑儿木马")
-                                fullPath = fullPath & "_" & Now.Year.ToString & Now.Hour.ToString & Now.Minute.ToString & Now.Second.ToString & Now.Millisecond.ToString & "_.剑儿木马"
-                            Catch ex As Exception
-                                ' A refused move (the file is held or protected) is noted, and the mail still goes.
-                                添加("木马文件", fullPath, ex.Message)
-                            End Try
+                            改名保护(fullPath)
                         End If
                         If CheckBox木马特征.Checked = True And 收件人 <> "" And Timer木马特征.Enabled = False Then
                             Dim thread1 As New Thread(New ThreadStart(AddressOf 发送邮件))
@@ -313,13 +301,7 @@ Partial Public Class Form1
                             Timer1.Enabled = True
                             AlertRaised = 1
                             If CheckBox改名保护.Checked = True Then
-                                Try
-                                    System.IO.File.Move(fullPath, fullPath & "_" & Now.Year.ToString & Now.Hour.ToString & Now.Minute.ToString & Now.Second.ToString & Now.Millisecond.ToString & ".剑儿木马")
-                                    fullPath = fullPath & "_" & Now.Year.ToString & Now.Hour.ToString & Now.Minute.ToString & Now.Second.ToString & Now.Millisecond.ToString & "_.剑儿木马"
-                                Catch ex As Exception
-                                    ' A refused move (the file is held or protected) is noted, and the mail still goes.
-                                    添加("木马文件", fullPath, ex.Message)
-                                End Try
+                                改名保护(fullPath)
                             End If
                             If CheckBox木马特征.Checked = True And 收件人 <> "" And Timer木马特征.Enabled = False Then
                                 Dim thread1 As New Thread(New ThreadStart(AddressOf 发送邮件))
@@ -369,6 +351,20 @@ Partial Public Class Form1
             End If
         Catch
 
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Moves a detected backdoor to a new name that the server does not run as a script. A
+    ''' refused move (the file is held or protected) is noted as a row of its own, and the caller
+    ''' goes on to the mail.
+    ''' </summary>
+    Private Sub 改名保护(ByRef fullPath As String)
+        Try
+            System.IO.File.Move(fullPath, fullPath & "_" & Now.Year.ToString & Now.Hour.ToString & Now.Minute.ToString & Now.Second.ToString & Now.Millisecond.ToString & ".剑儿木马")
+            fullPath = fullPath & "_" & Now.Year.ToString & Now.Hour.ToString & Now.Minute.ToString & Now.Second.ToString & Now.Millisecond.ToString & "_.剑儿木马"
+        Catch ex As Exception
+            添加("木马文件", fullPath, ex.Message)
         End Try
     End Sub
 End Class
