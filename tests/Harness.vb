@@ -179,6 +179,11 @@ Public Module Harness
         Return UI(Function() fi.GetValue(Main))
     End Function
 
+    ''' <summary>A file of that name in the program's log folder.</summary>
+    Public Function LogFile(ByVal name As String) As String
+        Return Path.Combine(CStr(Field("LogDirectory")), name)
+    End Function
+
     ''' <summary>What the stand-in programs were asked since the last ClearCalls.</summary>
     Public Function Calls() As String()
         Dim log As String = Path.Combine(Stubs, "calls.log")

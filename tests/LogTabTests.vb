@@ -26,10 +26,6 @@ Public Class LogTabTests
            End Sub)
     End Sub
 
-    Private Function LogFile(ByVal name As String) As String
-        Return Path.Combine(CStr(Field("LogDirectory")), name)
-    End Function
-
     ' Chooses a log as the user does: selects it and clicks; waits until it is loaded.
     Private Sub Choose(ByVal name As String)
         UI(Sub() f.ListBox日志列表.SelectedItem = name)

@@ -18,7 +18,7 @@ Public Class TrayAndMailTests
 
     ' The day's log file, which the save timer writes.
     Private Shared Function DayLog() As String
-        Return Path.Combine(CStr(Field("LogDirectory")), Now.ToString("yyyy-MM-dd") & ".log")
+        Return LogFile(Now.ToString("yyyy-MM-dd") & ".log")
     End Function
 
     <Fact>
